@@ -38,6 +38,30 @@ Module Variables
     Public Const SAMPLE_RATE_60SEC As Integer = 4
 
     ''' <summary>
+    ''' The sample-rate bits as the graph timer tests them: TwoSec stores a sample on every
+    ''' one-second tick, OneSec and half_sec only when tmr_SaveTick raised SaveDataArray.
+    ''' </summary>
+    Public Enum SampleRate
+        TwoSec = SAMPLE_RATE_1SEC
+        OneSec = SAMPLE_RATE_10SEC
+        half_sec = SAMPLE_RATE_60SEC
+    End Enum
+
+    ''' <summary>
+    ''' Threshold register addresses: thresholds starts the 12-byte block of the sag, surge,
+    ''' over-current and over-power limits, Threshold_1 to Threshold_4 in that order;
+    ''' LineThresholdValue is the over-temperature limit.
+    ''' </summary>
+    Public Enum MCP39F511_Reg As UInt16
+        thresholds = &HA0
+        Threshold_1 = &HA0
+        Threshold_2 = &HA2
+        Threshold_3 = &HA4
+        Threshold_4 = &HA8
+        LineThresholdValue = &HD8
+    End Enum
+
+    ''' <summary>
     ''' Raw and rescaled are separate bits, so both can be set together, giving 3.
     ''' </summary>
     Public CsvXlsxDataType As UInt16

@@ -3,7 +3,6 @@ Imports System.Math
 Imports MCP39Fxxx_Driver.MCP39Fxxx_Driver
 Imports DocumentFormat.OpenXml
 Imports DocumentFormat.OpenXml.Packaging
-Imports DocumentFormat.OpenXml.Spreadsheet
 
 Partial Public Class frm_EnergyMeter
     Inherits System.Windows.Forms.Form

@@ -156,7 +156,7 @@ Public Class frm_ReadCsvData
                 End If
                 ' CompareMethod.Text makes the check case-insensitive, so ".CSV" is accepted as
                 ' well.
-                If StrComp(Path.GetExtension(ofd_CsvFile.FileName), ".csv", CompareMethod.Text) <> 0 Then
+                If StrComp(Path.GetExtension(ofd_CsvFile.FileName), ".csv", Microsoft.VisualBasic.CompareMethod.Text) <> 0 Then
                     ' File name not correct
                     Failed_OpenCvsFile()
                     Exit Sub
@@ -171,7 +171,7 @@ Public Class frm_ReadCsvData
                 ' Change form declaration
                 Me.Text = FormTitle + " - File opened: " + Open_Cvs_Full_Path
                 ' Actually, is possible that file open is the same as the file now saving.
-                If StrComp(Open_Cvs_File_Name, Date.Now.Year.ToString("0000") + Date.Now.Month.ToString("00") + Date.Now.Day.ToString("00") + ".csv", CompareMethod.Text) = 0 Then
+                If StrComp(Open_Cvs_File_Name, Date.Now.Year.ToString("0000") + Date.Now.Month.ToString("00") + Date.Now.Day.ToString("00") + ".csv", Microsoft.VisualBasic.CompareMethod.Text) = 0 Then
                     ' Is the same file open, verify If the file is in use
                     If ReadOutputRegistersInProgress Then
                         ' It isn't possible to use the displayed file

@@ -139,7 +139,7 @@ Public Class frm_ReadCvsData_2
             Case Windows.Forms.DialogResult.OK
                 If ofd_CsvFile.FileName Is Nothing = True Then
                     Failed_OpenCvsFile()
-                ElseIf StrComp(Path.GetExtension(ofd_CsvFile.FileName), ".csv", CompareMethod.Text) = 0 Then
+                ElseIf StrComp(Path.GetExtension(ofd_CsvFile.FileName), ".csv", Microsoft.VisualBasic.CompareMethod.Text) = 0 Then
                     ' The path parts are stored in module-level fields that Failed_OpenCvsFile
                     ' resets.
                     Open_Cvs_Full_Path = ofd_CsvFile.FileName
@@ -149,7 +149,7 @@ Public Class frm_ReadCvsData_2
                     Me.Text = FormTitle & " - File opened: " & Open_Cvs_Full_Path
                     ' Today's log is named yyyyMMdd.csv, for example 20240105.csv for 5 January
                     ' 2024. It is refused while a register reading is in progress.
-                    If StrComp(Open_Cvs_File_Name, Now.Year.ToString("0000") & Now.Month.ToString("00") & Now.Day.ToString("00") & ".csv", CompareMethod.Text) = 0 Then
+                    If StrComp(Open_Cvs_File_Name, Now.Year.ToString("0000") & Now.Month.ToString("00") & Now.Day.ToString("00") & ".csv", Microsoft.VisualBasic.CompareMethod.Text) = 0 Then
                         If ReadOutputRegistersInProgress = True Then
                             MsgBox("Data reading in progress, it isn't possible to read this file", MsgBoxStyle.Critical, "Error")
                             Failed_OpenCvsFile()
