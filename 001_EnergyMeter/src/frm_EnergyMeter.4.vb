@@ -88,15 +88,12 @@ Partial Class frm_EnergyMeter
                 ' ArgumentOutOfRangeException. So each of these boxes needs at least one item, and
                 ' the PGA boxes need at least four.
                 SystemConfRegComboBox(i).SelectedIndex = 0
-                SystemConfRegComboBox(i).SelectedItem = 0
             Else
                 SystemConfRegComboBox(i).SelectedIndex = 3
-                SystemConfRegComboBox(i).SelectedItem = 3
             End If
         Next
         For i As Integer = 0 To MinMaxConfRegComboBox.Length - 1
             MinMaxConfRegComboBox(i).SelectedIndex = 0
-            MinMaxConfRegComboBox(i).SelectedItem = 0
         Next
         Return True
     End Function

@@ -255,7 +255,7 @@ Partial Class frm_EnergyMeter
     Friend WithEvents pct_Trash As System.Windows.Forms.PictureBox
     Friend WithEvents pct_RecallCsvData2 As System.Windows.Forms.PictureBox
 
-    Private ToolTips As ToolTip
+    Private ToolTips As New ToolTip
 
     Public SevenSegPctBox() As Bitmap
     Public RealTimeGraphPctBox() As PictureBox
