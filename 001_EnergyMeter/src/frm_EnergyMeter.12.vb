@@ -45,7 +45,7 @@ Partial Public Class frm_EnergyMeter
         Dim PFData As Integer
 
         ' Little-endian: low byte at 212, high at 213; bytes 0x12, 0x00 give 0x0012, shown as P.
-        TempData = Class_COM.MCP39F511_Array(212) + (Class_COM.MCP39F511_Array(213) << 8)
+        TempData = Class_COM.MCP39F511_Array(212) + (CUInt(Class_COM.MCP39F511_Array(213)) << 8)
         ' This must run before the Select Case below, because the scaling there is chosen by the
         ' combo index it sets.
         UpdateCmbMinMaxRegisters(TempData, 0)
@@ -54,7 +54,7 @@ Partial Public Class frm_EnergyMeter
         dgv_AllRegisters.Item(3, 69).Value = "0x" & TempData.ToString("X4")
         MCP39F511_Array(69).RegValue = "0x" & TempData.ToString("X4")
 
-        TempData = Class_COM.MCP39F511_Array(214) + (Class_COM.MCP39F511_Array(215) << 8)
+        TempData = Class_COM.MCP39F511_Array(214) + (CUInt(Class_COM.MCP39F511_Array(215)) << 8)
         UpdateCmbMinMaxRegisters(TempData, 1)
         dgv_AllRegisters.Item(3, 70).Value = "0x" & TempData.ToString("X4")
         MCP39F511_Array(70).RegValue = "0x" & TempData.ToString("X4")
@@ -65,35 +65,35 @@ Partial Public Class frm_EnergyMeter
             Case 0, 5, 6, 7 ' Vrms:, P:, Q:, S:
                 ' Four little-endian bytes; channel 1 uses 62-65 and 78-81, and channel 2 the same
                 ' pattern 4 bytes later.
-                TempData2 = Class_COM.MCP39F511_Array(62) + (Class_COM.MCP39F511_Array(63) << 8) + (Class_COM.MCP39F511_Array(64) << 16) + (Class_COM.MCP39F511_Array(65) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(62) + (CUInt(Class_COM.MCP39F511_Array(63)) << 8) + (CUInt(Class_COM.MCP39F511_Array(64)) << 16) + (CUInt(Class_COM.MCP39F511_Array(65)) << 24)
                 ' Two decimals: a raw 23012 shows as "230.12".
                 OutputRegTextBox(11).Text = CStr(TempData2 / 100)
 
-                TempData2 = Class_COM.MCP39F511_Array(78) + (Class_COM.MCP39F511_Array(79) << 8) + (Class_COM.MCP39F511_Array(80) << 16) + (Class_COM.MCP39F511_Array(81) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(78) + (CUInt(Class_COM.MCP39F511_Array(79)) << 8) + (CUInt(Class_COM.MCP39F511_Array(80)) << 16) + (CUInt(Class_COM.MCP39F511_Array(81)) << 24)
                 OutputRegTextBox(12).Text = CStr(TempData2 / 100)
 
             Case 1, 4 ' Freq:, Irms:
-                TempData2 = Class_COM.MCP39F511_Array(62) + (Class_COM.MCP39F511_Array(63) << 8) + (Class_COM.MCP39F511_Array(64) << 16) + (Class_COM.MCP39F511_Array(65) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(62) + (CUInt(Class_COM.MCP39F511_Array(63)) << 8) + (CUInt(Class_COM.MCP39F511_Array(64)) << 16) + (CUInt(Class_COM.MCP39F511_Array(65)) << 24)
                 ' Three decimals: a raw 50012 shows as "50.012".
                 OutputRegTextBox(11).Text = CStr(TempData2 / 1000)
 
-                TempData2 = Class_COM.MCP39F511_Array(78) + (Class_COM.MCP39F511_Array(79) << 8) + (Class_COM.MCP39F511_Array(80) << 16) + (Class_COM.MCP39F511_Array(81) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(78) + (CUInt(Class_COM.MCP39F511_Array(79)) << 8) + (CUInt(Class_COM.MCP39F511_Array(80)) << 16) + (CUInt(Class_COM.MCP39F511_Array(81)) << 24)
                 OutputRegTextBox(12).Text = CStr(TempData2 / 1000)
 
             Case 2 '"AnaIn:"
-                TempData2 = Class_COM.MCP39F511_Array(62) + (Class_COM.MCP39F511_Array(63) << 8) + (Class_COM.MCP39F511_Array(64) << 16) + (Class_COM.MCP39F511_Array(65) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(62) + (CUInt(Class_COM.MCP39F511_Array(63)) << 8) + (CUInt(Class_COM.MCP39F511_Array(64)) << 16) + (CUInt(Class_COM.MCP39F511_Array(65)) << 24)
                 ' Analog input is shown as a raw count, unscaled.
                 OutputRegTextBox(11).Text = CStr(TempData2)
 
-                TempData2 = Class_COM.MCP39F511_Array(78) + (Class_COM.MCP39F511_Array(79) << 8) + (Class_COM.MCP39F511_Array(80) << 16) + (Class_COM.MCP39F511_Array(81) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(78) + (CUInt(Class_COM.MCP39F511_Array(79)) << 8) + (CUInt(Class_COM.MCP39F511_Array(80)) << 16) + (CUInt(Class_COM.MCP39F511_Array(81)) << 24)
                 OutputRegTextBox(12).Text = CStr(TempData2)
 
             Case 3 '"PF:"
                 ' Power factor goes through CalcPowerFactor, not a fixed divisor.
-                PFData = Class_COM.MCP39F511_Array(62) + (Class_COM.MCP39F511_Array(63) << 8) + (Class_COM.MCP39F511_Array(64) << 16) + (Class_COM.MCP39F511_Array(65) << 24)
+                PFData = Class_COM.MCP39F511_Array(62) + (CUInt(Class_COM.MCP39F511_Array(63)) << 8) + (CUInt(Class_COM.MCP39F511_Array(64)) << 16) + (CUInt(Class_COM.MCP39F511_Array(65)) << 24)
                 OutputRegTextBox(11).Text = CalcPowerFactor(PFData, 0)
 
-                PFData = Class_COM.MCP39F511_Array(78) + (Class_COM.MCP39F511_Array(79) << 8) + (Class_COM.MCP39F511_Array(80) << 16) + (Class_COM.MCP39F511_Array(81) << 24)
+                PFData = Class_COM.MCP39F511_Array(78) + (CUInt(Class_COM.MCP39F511_Array(79)) << 8) + (CUInt(Class_COM.MCP39F511_Array(80)) << 16) + (CUInt(Class_COM.MCP39F511_Array(81)) << 24)
                 OutputRegTextBox(12).Text = CalcPowerFactor(PFData, 0)
 
             ' Index 8 is the disabled code 0, so no value is shown.
@@ -105,31 +105,31 @@ Partial Public Class frm_EnergyMeter
         ' Same decoding for channel 2, into boxes 13 and 14.
         Select Case MinMaxConfRegComboBox(1).SelectedIndex
             Case 0, 5, 6, 7 ' Vrms:, P:, Q:, S:
-                TempData2 = Class_COM.MCP39F511_Array(66) + (Class_COM.MCP39F511_Array(67) << 8) + (Class_COM.MCP39F511_Array(68) << 16) + (Class_COM.MCP39F511_Array(69) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(66) + (CUInt(Class_COM.MCP39F511_Array(67)) << 8) + (CUInt(Class_COM.MCP39F511_Array(68)) << 16) + (CUInt(Class_COM.MCP39F511_Array(69)) << 24)
                 OutputRegTextBox(13).Text = CStr(TempData2 / 100)
 
-                TempData2 = Class_COM.MCP39F511_Array(82) + (Class_COM.MCP39F511_Array(83) << 8) + (Class_COM.MCP39F511_Array(84) << 16) + (Class_COM.MCP39F511_Array(85) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(82) + (CUInt(Class_COM.MCP39F511_Array(83)) << 8) + (CUInt(Class_COM.MCP39F511_Array(84)) << 16) + (CUInt(Class_COM.MCP39F511_Array(85)) << 24)
                 OutputRegTextBox(14).Text = CStr(TempData2 / 100)
 
             Case 1, 4 ' Freq:, Irms:
-                TempData2 = Class_COM.MCP39F511_Array(66) + (Class_COM.MCP39F511_Array(67) << 8) + (Class_COM.MCP39F511_Array(68) << 16) + (Class_COM.MCP39F511_Array(69) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(66) + (CUInt(Class_COM.MCP39F511_Array(67)) << 8) + (CUInt(Class_COM.MCP39F511_Array(68)) << 16) + (CUInt(Class_COM.MCP39F511_Array(69)) << 24)
                 OutputRegTextBox(13).Text = CStr(TempData2 / 1000)
 
-                TempData2 = Class_COM.MCP39F511_Array(82) + (Class_COM.MCP39F511_Array(83) << 8) + (Class_COM.MCP39F511_Array(84) << 16) + (Class_COM.MCP39F511_Array(85) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(82) + (CUInt(Class_COM.MCP39F511_Array(83)) << 8) + (CUInt(Class_COM.MCP39F511_Array(84)) << 16) + (CUInt(Class_COM.MCP39F511_Array(85)) << 24)
                 OutputRegTextBox(14).Text = CStr(TempData2 / 1000)
 
             Case 2 '"AnaIn:"
-                TempData2 = Class_COM.MCP39F511_Array(66) + (Class_COM.MCP39F511_Array(67) << 8) + (Class_COM.MCP39F511_Array(68) << 16) + (Class_COM.MCP39F511_Array(69) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(66) + (CUInt(Class_COM.MCP39F511_Array(67)) << 8) + (CUInt(Class_COM.MCP39F511_Array(68)) << 16) + (CUInt(Class_COM.MCP39F511_Array(69)) << 24)
                 OutputRegTextBox(13).Text = CStr(TempData2)
 
-                TempData2 = Class_COM.MCP39F511_Array(82) + (Class_COM.MCP39F511_Array(83) << 8) + (Class_COM.MCP39F511_Array(84) << 16) + (Class_COM.MCP39F511_Array(85) << 24)
+                TempData2 = Class_COM.MCP39F511_Array(82) + (CUInt(Class_COM.MCP39F511_Array(83)) << 8) + (CUInt(Class_COM.MCP39F511_Array(84)) << 16) + (CUInt(Class_COM.MCP39F511_Array(85)) << 24)
                 OutputRegTextBox(14).Text = CStr(TempData2)
 
             Case 3 '"PF:"
-                PFData = Class_COM.MCP39F511_Array(66) + (Class_COM.MCP39F511_Array(67) << 8) + (Class_COM.MCP39F511_Array(68) << 16) + (Class_COM.MCP39F511_Array(69) << 24)
+                PFData = Class_COM.MCP39F511_Array(66) + (CUInt(Class_COM.MCP39F511_Array(67)) << 8) + (CUInt(Class_COM.MCP39F511_Array(68)) << 16) + (CUInt(Class_COM.MCP39F511_Array(69)) << 24)
                 OutputRegTextBox(13).Text = CalcPowerFactor(PFData, 0)
 
-                PFData = Class_COM.MCP39F511_Array(82) + (Class_COM.MCP39F511_Array(83) << 8) + (Class_COM.MCP39F511_Array(84) << 16) + (Class_COM.MCP39F511_Array(85) << 24)
+                PFData = Class_COM.MCP39F511_Array(82) + (CUInt(Class_COM.MCP39F511_Array(83)) << 8) + (CUInt(Class_COM.MCP39F511_Array(84)) << 16) + (CUInt(Class_COM.MCP39F511_Array(85)) << 24)
                 OutputRegTextBox(14).Text = CalcPowerFactor(PFData, 0)
 
             Case 8 '    "---:"

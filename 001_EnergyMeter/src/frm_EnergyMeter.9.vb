@@ -119,7 +119,7 @@ Partial Public Class frm_EnergyMeter
         ' Bytes are taken from MCP39F511_Array at the indices of the register addresses requested
         ' above, low byte first. Reading 28 bytes from address 2 fills indices 2 to 29, which
         ' covers every register decoded up to apparent power.
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(2) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(3) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(2) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(3)) << 8)
         dgv_AllRegisters.Item(3, 1).Value = "0b" & Convert.ToString(RegBuffer16, 2).PadLeft(16, "0")
 
         SystemStatusRegPctBox(0).BackgroundImage = My.Resources.grey_led_md_24x24
@@ -162,34 +162,34 @@ Partial Public Class frm_EnergyMeter
 
         'bits 12 to 15 are reserved
 
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(6) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(7) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(6) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(7)) << 8)
         dgv_AllRegisters.Item(3, 3).Value = "0x" & RegBuffer16.ToString("X4")
         ' The raw count is shifted by the configured decimals. For example, raw 2301 with
         ' VoltageDecimals 1 shows as 230.1.
         OutputRegTextBox(0).Text = RegBuffer16 / (10 ^ Variables.VoltageDecimals)
 
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(8) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(9) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(8) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(9)) << 8)
         dgv_AllRegisters.Item(3, 4).Value = "0x" & RegBuffer16.ToString("X4")
         OutputRegTextBox(1).Text = RegBuffer16 / (10 ^ Variables.FrequencyDecimals)
 
-        PowerDirectiongValue = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(12) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(13) << 8)
+        PowerDirectiongValue = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(12) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(13)) << 8)
         dgv_AllRegisters.Item(3, 6).Value = "0x" & PowerDirectiongValue.ToString("X4")
         ' The value is held in an Integer so that bit 15 survives for the sign test in
         ' CalcPowerFactor. Passing False selects unformatted output.
         OutputRegTextBox(2).Text = CalcPowerFactor(PowerDirectiongValue, 0)
 
         RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(14)) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(15) << 8) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(16) << 16) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(17) << 24)
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(15)) << 8) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(16)) << 16) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(17)) << 24)
 
         dgv_AllRegisters.Item(3, 7).Value = "0x" & RegBuffer32.ToString("X8")
         OutputRegTextBox(3).Text = RegBuffer32 / (10 ^ Variables.CurrentDecimals)
 
         RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(18)) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(19) << 8) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(20) << 16) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(21) << 24)
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(19)) << 8) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(20)) << 16) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(21)) << 24)
         dgv_AllRegisters.Item(3, 8).Value = "0x" & RegBuffer32.ToString("X8")
         OutputRegTextBox(4).Text = RegBuffer32 / (10 ^ Variables.ActivePowerDecimals)
         ' When bit 4 is clear the active power is shown negative. Raw 1500 with two decimals shows
@@ -197,17 +197,17 @@ Partial Public Class frm_EnergyMeter
         If Not ActivePowerIsPositive Then OutputRegTextBox(4).Text = "-" & RegBuffer32 / (10 ^ Variables.ActivePowerDecimals)
 
         RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(22)) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(23) << 8) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(24) << 16) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(25) << 24)
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(23)) << 8) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(24)) << 16) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(25)) << 24)
         dgv_AllRegisters.Item(3, 9).Value = "0x" & RegBuffer32.ToString("X8")
         OutputRegTextBox(5).Text = RegBuffer32 / (10 ^ Variables.ReactivePowerDecimals)
         If Not ReactivePowerIsPositive Then OutputRegTextBox(5).Text = "-" & RegBuffer32 / (10 ^ Variables.ReactivePowerDecimals)
 
         RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(26)) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(27) << 8) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(28) << 16) +
-                      (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(29) << 24)
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(27)) << 8) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(28)) << 16) +
+                      (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(29)) << 24)
         dgv_AllRegisters.Item(3, 10).Value = "0x" & RegBuffer32.ToString("X8")
         OutputRegTextBox(6).Text = RegBuffer32 / (10 ^ Variables.ApparentPowerDecimals)
 
@@ -335,7 +335,7 @@ Partial Public Class frm_EnergyMeter
         Dim RegBuffer32 As UInt32
 
         'Address 0x5E (94) 
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(96) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(97) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(96) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(97)) << 8)
         CalibRegTextBox(0).Text = RegBuffer16
         dgv_AllRegisters.Item(3, 24).Value = "0x" & RegBuffer16.ToString("X4")
         ' The row in dgv_AllRegisters and the index into Variables.MCP39F511_Array are the same
@@ -343,26 +343,26 @@ Partial Public Class frm_EnergyMeter
         Variables.MCP39F511_Array(24).RegValue = "0x" & RegBuffer16.ToString("X4")
 
         'Address 0x60 (96) 
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(98) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(99) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(98) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(99)) << 8)
         CalibRegTextBox(1).Text = RegBuffer16
         dgv_AllRegisters.Item(3, 25).Value = "0x" & RegBuffer16.ToString("X4")
         Variables.MCP39F511_Array(25).RegValue = "0x" & RegBuffer16.ToString("X4")
 
         '0x62 (98)
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(100) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(101) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(100) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(101)) << 8)
         CalibRegTextBox(2).Text = RegBuffer16
         dgv_AllRegisters.Item(3, 26).Value = "0x" & RegBuffer16.ToString("X4")
         Variables.MCP39F511_Array(26).RegValue = "0x" & RegBuffer16.ToString("X4")
 
         '0x64 (100)
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(102) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(103) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(102) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(103)) << 8)
         CalibRegTextBox(3).Text = RegBuffer16
         dgv_AllRegisters.Item(3, 27).Value = "0x" & RegBuffer16.ToString("X4")
         Variables.MCP39F511_Array(27).RegValue = "0x" & RegBuffer16.ToString("X4")
 
         '0x66 (102)
-        RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(104)) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(105) << 8) +
-       (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(106) << 16) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(107) << 24)
+        RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(104)) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(105)) << 8) +
+       (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(106)) << 16) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(107)) << 24)
         dgv_AllRegisters.Item(3, 28).Value = "0x" & RegBuffer32.ToString("X8")
         Variables.MCP39F511_Array(28).RegValue = "0x" & RegBuffer32.ToString("X8")
 
@@ -380,8 +380,8 @@ Partial Public Class frm_EnergyMeter
 
 
         '0x6A (106)
-        RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(108)) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(109) << 8) +
-       (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(110) << 16) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(111) << 24)
+        RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(108)) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(109)) << 8) +
+       (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(110)) << 16) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(111)) << 24)
         dgv_AllRegisters.Item(3, 29).Value = "0x" & RegBuffer32.ToString("X8")
         Variables.MCP39F511_Array(29).RegValue = "0x" & RegBuffer32.ToString("X8")
         CalibRegTextBox(5).Text = RegBuffer32
@@ -392,8 +392,8 @@ Partial Public Class frm_EnergyMeter
 
 
         '0x6E (110)
-        RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(112)) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(113) << 8) +
-       (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(114) << 16) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(115) << 24)
+        RegBuffer32 = (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(112)) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(113)) << 8) +
+       (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(114)) << 16) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(115)) << 24)
         dgv_AllRegisters.Item(3, 30).Value = "0x" & RegBuffer32.ToString("X8")
         Variables.MCP39F511_Array(30).RegValue = "0x" & RegBuffer32.ToString("X8")
         CalibRegTextBox(6).Text = RegBuffer32
@@ -403,7 +403,7 @@ Partial Public Class frm_EnergyMeter
         End If
 
         '0x72 (114)
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(116) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(117) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(116) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(117)) << 8)
         dgv_AllRegisters.Item(3, 31).Value = "0x" & RegBuffer16.ToString("X4")
         Variables.MCP39F511_Array(31).RegValue = "0x" & RegBuffer16.ToString("X4")
         CalibRegTextBox(7).Text = RegBuffer16
@@ -415,7 +415,7 @@ Partial Public Class frm_EnergyMeter
         End If
 
         '0x74 (116)
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(118) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(119) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(118) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(119)) << 8)
         dgv_AllRegisters.Item(3, 32).Value = "0x" & RegBuffer16.ToString("X4")
         Variables.MCP39F511_Array(32).RegValue = "0x" & RegBuffer16.ToString("X4")
         CalibRegTextBox(8).Text = RegBuffer16
@@ -425,7 +425,7 @@ Partial Public Class frm_EnergyMeter
         End If
 
         '0x76 (118)
-        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(120) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(121) << 8)
+        RegBuffer16 = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(120) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(121)) << 8)
         ' This register gets no sign check and is always shown unsigned.
         CalibRegTextBox(9).Text = RegBuffer16
         dgv_AllRegisters.Item(3, 33).Value = "0x" & RegBuffer16.ToString("X4")

@@ -232,13 +232,13 @@ Public Class frm_SetThreshold
         With frm_EnergyMeter
 
             ' Bytes are joined low byte first. The bytes F0 and 00 give 240.
-            Value = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 1) << 8)
+            Value = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 1)) << 8)
             ThresholdRegTextBox(0).Text = Value
 
             .dgv_AllRegisters.Item(3, 45).Value = "0x" + Value.ToString("X4")
             Variables.MCP39F511_Array(45).RegValue = "0x" + Value.ToString("X4")
 
-            Value = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 2) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 3) << 8)
+            Value = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 2) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 3)) << 8)
             ThresholdRegTextBox(1).Text = Value
 
             .dgv_AllRegisters.Item(3, 46).Value = "0x" + Value.ToString("X4")
@@ -261,7 +261,7 @@ Public Class frm_SetThreshold
             .dgv_AllRegisters.Item(3, 48).Value = "0x" + Value32.ToString("X8")
             Variables.MCP39F511_Array(48).RegValue = "0x" + Value32.ToString("X8")
 
-            Value = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.LineThresholdValue) + (MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.LineThresholdValue + 1) << 8)
+            Value = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.LineThresholdValue) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.LineThresholdValue + 1)) << 8)
             ThresholdRegTextBox(4).Text = Value
 
             .dgv_AllRegisters.Item(3, 71).Value = "0x" + Value.ToString("X4")

@@ -5,12 +5,14 @@
 ' A frame is 0xA5, its length, commands, and the sum of the other bytes mod 256. Commands: 0x41
 ' sets the address pointer, 0x4E n reads n bytes there (answered 0x06, n + 3, data, checksum),
 ' 0x4D n data writes them and 0x53 saves to flash (answered 0x06). A bad checksum is answered
-' 0x51, a command it does not know 0x15.
+' 0x51, a command it does not know 0x15. A save with 0xA5A5 written at 0x5E reloads the map as it
+' was loaded, the chip's factory parameters.
 Imports System.IO
 
 Module Chip
 
     ReadOnly Registers(255) As Byte
+    Dim Factory As Byte()
 
     Sub Main(args As String())
         For Each line In File.ReadAllLines(args(0))
@@ -23,6 +25,8 @@ Module Chip
                 address += 1
             Next
         Next
+
+        Factory = CType(Registers.Clone(), Byte())
 
         Dim input = Console.OpenStandardInput()
         Dim output = Console.OpenStandardOutput()
@@ -69,6 +73,7 @@ Module Chip
                     Next
                     i += 2 + count
                 Case &H53
+                    If Registers(&H5E) = &HA5 AndAlso Registers(&H5F) = &HA5 Then Factory.CopyTo(Registers, 0)
                     i += 1
                 Case Else
                     Return {&H15}

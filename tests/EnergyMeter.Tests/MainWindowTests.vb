@@ -8,8 +8,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub LoadFillsTheRegisterTableAndSetsTheDefaults()
-        Using form As New frm_EnergyMeter()
-            form.Show()
+        Using form = MeterSession.NewMainWindow()
             Dim grid = form.dgv_AllRegisters
             Assert.Equal(76, grid.Rows.Count - If(grid.AllowUserToAddRows, 1, 0))
             Assert.Equal("0x00E0", grid.Rows(75).Cells(0).Value)

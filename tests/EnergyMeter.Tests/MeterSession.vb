@@ -1,0 +1,113 @@
+Imports System.IO
+Imports System.Reflection
+Imports EnergyMeter
+Imports MCP39Fxxx_Driver
+
+''' <summary>
+''' The main window as the program creates it (its default instance), linked through
+''' Communication > Open communication and Open Device to the chip stand-in, or to no chip.
+''' </summary>
+Public NotInheritable Class MeterSession
+    Implements IDisposable
+
+    Public ReadOnly Chip As ChipStandIn
+    Public ReadOnly Form As frm_EnergyMeter
+
+    ''' <summary>The default map with these lines applied over it.</summary>
+    Public Sub New(ParamArray mapLines As String())
+        Chip = New ChipStandIn(File.ReadAllLines(Path.Combine(ChipStandIn.Stubs, "Chip", "default-map.txt")).Concat(mapLines).ToArray())
+        Form = NewMainWindow()
+        Form.smnu_OpenCommunication.PerformClick()
+        Class_COM.frmCOM.cmd_OpenCOM.PerformClick()
+        If Not Class_COM.DeviceFounded Then
+            Dispose()
+            Throw New InvalidOperationException("The chip stand-in was not found.")
+        End If
+    End Sub
+
+    ''' <summary>The main window with no chip found.</summary>
+    Public Sub New(noChip As Boolean)
+        Form = NewMainWindow()
+        Class_COM.DeviceFounded = False
+    End Sub
+
+    ''' <summary>
+    ''' Shows the program's main window as at the program's start: the register table that the
+    ''' window's Load builds once per process is dropped first.
+    ''' </summary>
+    Public Shared Function NewMainWindow() As frm_EnergyMeter
+        EnergyMeter.My.MyProject.Forms.frm_EnergyMeter = Nothing
+        Variables.MCP39F511_Array = Nothing
+        Dim window = EnergyMeter.My.MyProject.Forms.frm_EnergyMeter
+        window.Show()
+        Return window
+    End Function
+
+    ''' <summary>Reads the chip's registers back through the driver.</summary>
+    Public Function ChipBytes(address As Integer, count As Integer) As Byte()
+        Class_COM.Address = CUShort(address)
+        Class_COM.ReadByte = CByte(count)
+        Assert.True(Class_COM.Send_Cmd_ReadData_Request())
+        Return Class_COM.MCP39F511_Array.Skip(address).Take(count).ToArray()
+    End Function
+
+    ''' <summary>Raises a control's event as the framework does, so the form's handler runs.</summary>
+    Public Shared Sub Raise(control As Control, method As String, args As EventArgs)
+        GetType(Control).GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {args})
+    End Sub
+
+    ''' <summary>Types the characters into the box through its KeyPress handler.</summary>
+    Public Shared Function Type(box As TextBox, text As String) As TextBox
+        For Each c In text
+            Dim e As New KeyPressEventArgs(c)
+            Raise(box, "OnKeyPress", e)
+            If Not e.Handled AndAlso c <> ControlChars.Cr AndAlso c <> ChrW(8) Then box.AppendText(c)
+        Next
+        Return box
+    End Function
+
+    Public Shared Sub LeaveBox(box As TextBox)
+        Raise(box, "OnLostFocus", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action and answers the message box it shows with the given button; returns the
+    ''' captions of the boxes shown.
+    ''' </summary>
+    Public Shared Function Answering(answer As DialogResult, action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Using timer As New Timer With {.Interval = 100}
+            AddHandler timer.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           If f.Modal Then
+                                               shown.Add(f.Text)
+                                               f.DialogResult = answer
+                                           End If
+                                       Next
+                                   End Sub
+            timer.Start()
+            action()
+        End Using
+        Return shown
+    End Function
+
+    ''' <summary>Lets the form's timers run until the condition holds or the time is up.</summary>
+    Public Shared Sub WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 10)
+        Dim deadline = Date.Now.AddSeconds(seconds)
+        Do Until condition() OrElse Date.Now > deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Assert.True(condition())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Variables.ReadOutputRegistersInProgress = False
+        Variables.Project_Modified = False
+        Form.smnu_CloseCommunication.PerformClick()
+        Form.Dispose()
+        If Chip IsNot Nothing Then Chip.Dispose()
+        Class_COM.DeviceFounded = False
+    End Sub
+
+End Class
