@@ -71,17 +71,18 @@ Public NotInheritable Class MeterSession
     End Sub
 
     ''' <summary>
-    ''' Runs the action and answers the message box it shows with the given button; returns the
-    ''' captions of the boxes shown.
+    ''' Runs the action and answers each dialog it shows: the n-th by before(n), where one is given,
+    ''' else with the given button. Returns the captions of the dialogs shown.
     ''' </summary>
-    Public Shared Function Answering(answer As DialogResult, action As Action) As List(Of String)
+    Public Shared Function Answering(answer As DialogResult, action As Action, ParamArray before As Action()) As List(Of String)
         Dim shown As New List(Of String)
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick, Sub()
                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                            If f.Modal Then
+                                               Dim own = before.ElementAtOrDefault(shown.Count)
                                                shown.Add(f.Text)
-                                               f.DialogResult = answer
+                                               If own Is Nothing Then f.DialogResult = answer Else own()
                                            End If
                                        Next
                                    End Sub
@@ -89,6 +90,15 @@ Public NotInheritable Class MeterSession
             action()
         End Using
         Return shown
+    End Function
+
+    ''' <summary>Answers a file dialog by typing the file name and pressing its Open or Save button.</summary>
+    Public Shared Function Choose(dialog As FileDialog, file As String) As Action
+        Return Sub()
+                   Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                   CType(field("fileNameComboBox"), ComboBox).Text = file
+                   CType(field("openSaveButton"), Button).PerformClick()
+               End Sub
     End Function
 
     ''' <summary>Lets the form's timers run until the condition holds or the time is up.</summary>
@@ -104,7 +114,7 @@ Public NotInheritable Class MeterSession
     Public Sub Dispose() Implements IDisposable.Dispose
         Variables.ReadOutputRegistersInProgress = False
         Variables.Project_Modified = False
-        Form.smnu_CloseCommunication.PerformClick()
+        If Not Form.IsDisposed Then Form.smnu_CloseCommunication.PerformClick()
         Form.Dispose()
         If Chip IsNot Nothing Then Chip.Dispose()
         Class_COM.DeviceFounded = False
