@@ -442,10 +442,10 @@ Module WriteReadFile
             TempString = TempString.Remove(TempString.Length - 1, 1) 'Remove last separator
             TempString = TempString & Environment.NewLine 'Add new line
         Next
-        ' Drops the final two-character Windows new line so the caller's WriteLine ends the block
+        ' Drops the final new line so the caller's WriteLine ends the block
         ' with exactly one. With fewer than two elements in RawData_Array the loop never runs, and
         ' Remove on the empty string throws ArgumentOutOfRangeException.
-        TempString = TempString.Remove(TempString.Length - 2, 2) 'Remove last new line
+        TempString = TempString.Remove(TempString.Length - Environment.NewLine.Length, Environment.NewLine.Length) 'Remove last new line
         Return TempString
     End Function
 
@@ -539,7 +539,7 @@ Module WriteReadFile
         ' b".
         TempString = TempString.Remove(TempString.Length - 1, 1) 'Remove last space
         TempString = TempString & Environment.NewLine 'Add new line 
-        TempString = TempString.Remove(TempString.Length - 3, 3) 'Remove last separator "," and new line
+        TempString = TempString.Remove(TempString.Length - Environment.NewLine.Length - 1, Environment.NewLine.Length + 1) 'Remove last separator "," and new line
         Return TempString
     End Function
 
@@ -600,7 +600,6 @@ Module WriteReadFile
                 columnIndex = columnIndex + 1
                 rowInPage.Append(newCell)
             Next newVar
-            document.WorkbookPart.WorksheetParts.First().Worksheet.First.AppendChild(rowInPage.CloneNode(True))
         Next
 
         ' Save the workbook.

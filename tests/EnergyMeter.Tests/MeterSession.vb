@@ -16,13 +16,15 @@ Public NotInheritable Class MeterSession
     ''' <summary>The default map with these lines applied over it.</summary>
     Public Sub New(ParamArray mapLines As String())
         Chip = New ChipStandIn(File.ReadAllLines(Path.Combine(ChipStandIn.Stubs, "Chip", "default-map.txt")).Concat(mapLines).ToArray())
-        Form = NewMainWindow()
-        Form.smnu_OpenCommunication.PerformClick()
-        Class_COM.frmCOM.cmd_OpenCOM.PerformClick()
-        If Not Class_COM.DeviceFounded Then
+        Try
+            Form = NewMainWindow()
+            Form.smnu_OpenCommunication.PerformClick()
+            Class_COM.frmCOM.cmd_OpenCOM.PerformClick()
+            If Not Class_COM.DeviceFounded Then Throw New InvalidOperationException("The chip stand-in was not found.")
+        Catch
             Dispose()
-            Throw New InvalidOperationException("The chip stand-in was not found.")
-        End If
+            Throw
+        End Try
     End Sub
 
     ''' <summary>The main window with no chip found.</summary>
@@ -36,6 +38,12 @@ Public NotInheritable Class MeterSession
     ''' window's Load builds once per process is dropped first.
     ''' </summary>
     Public Shared Function NewMainWindow() As frm_EnergyMeter
+        ' The program joins its files' names to the base directory, which under this test host
+        ' has no closing separator: the files that ship beside the program are put there.
+        Dim folder = AppDomain.CurrentDomain.BaseDirectory
+        For Each name In {"CsvXlsxSettings.xml", "StartFile.xlsx"}
+            If Not folder.EndsWith("/") Then IO.File.Copy(Path.Combine(folder, name), folder & name, True)
+        Next
         EnergyMeter.My.MyProject.Forms.frm_EnergyMeter = Nothing
         Variables.MCP39F511_Array = Nothing
         Dim window = EnergyMeter.My.MyProject.Forms.frm_EnergyMeter
@@ -71,18 +79,27 @@ Public NotInheritable Class MeterSession
     End Sub
 
     ''' <summary>
-    ''' Runs the action and answers each dialog it shows: the n-th by before(n), where one is given,
-    ''' else with the given button. Returns the captions of the dialogs shown.
+    ''' Runs the action and answers each dialog it shows: the n-th by before(n), where one is given
+    ''' (it tells whether the dialog was ready for it), else with the given button. Returns the
+    ''' captions of the dialogs answered.
     ''' </summary>
-    Public Shared Function Answering(answer As DialogResult, action As Action, ParamArray before As Action()) As List(Of String)
+    Public Shared Function Answering(answer As DialogResult, action As Action, ParamArray before As Func(Of Boolean)()) As List(Of String)
         Dim shown As New List(Of String)
+        Dim giveUp = Date.Now.AddSeconds(20)
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick, Sub()
                                        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                           If f.Modal Then
+                                           If f.Modal AndAlso f.Visible Then
                                                Dim own = before.ElementAtOrDefault(shown.Count)
-                                               shown.Add(f.Text)
-                                               If own Is Nothing Then f.DialogResult = answer Else own()
+                                               If Date.Now > giveUp Then
+                                                   f.DialogResult = DialogResult.Cancel
+                                                   f.Close()
+                                               ElseIf own Is Nothing Then
+                                                   shown.Add(f.Text)
+                                                   f.DialogResult = answer
+                                               ElseIf own() Then
+                                                   shown.Add(f.Text)
+                                               End If
                                            End If
                                        Next
                                    End Sub
@@ -93,12 +110,15 @@ Public NotInheritable Class MeterSession
     End Function
 
     ''' <summary>Answers a file dialog by typing the file name and pressing its Open or Save button.</summary>
-    Public Shared Function Choose(dialog As FileDialog, file As String) As Action
-        Return Sub()
+    Public Shared Function Choose(dialog As FileDialog, file As String) As Func(Of Boolean)
+        Return Function()
                    Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+                   Dim button = CType(field("openSaveButton"), Button)
+                   If Not button.CanSelect Then Return False
                    CType(field("fileNameComboBox"), ComboBox).Text = file
-                   CType(field("openSaveButton"), Button).PerformClick()
-               End Sub
+                   button.PerformClick()
+                   Return True
+               End Function
     End Function
 
     ''' <summary>Lets the form's timers run until the condition holds or the time is up.</summary>
@@ -114,8 +134,8 @@ Public NotInheritable Class MeterSession
     Public Sub Dispose() Implements IDisposable.Dispose
         Variables.ReadOutputRegistersInProgress = False
         Variables.Project_Modified = False
-        If Not Form.IsDisposed Then Form.smnu_CloseCommunication.PerformClick()
-        Form.Dispose()
+        If Form IsNot Nothing AndAlso Not Form.IsDisposed Then Form.smnu_CloseCommunication.PerformClick()
+        If Form IsNot Nothing Then Form.Dispose()
         If Chip IsNot Nothing Then Chip.Dispose()
         Class_COM.DeviceFounded = False
     End Sub
