@@ -118,4 +118,32 @@ Public Class GraphAndLoggingTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ColumnsSeparatorAndDataTypeShapeTheSavedRows()
+        Dim folder = Path.Combine(Path.GetTempPath(), "meter-logs-" & Guid.NewGuid().ToString("N"))
+        Try
+            Using s As New MeterSession("0C: 00 C0")
+                Variables.PathToSaveCsvXlsxFile = folder
+                Variables.CsvXlsxParameters = Variables.CSV_FORMAT Or Variables.SAVE_VOLTAGE Or Variables.SAVE_POWER_FACTOR
+                Variables.CsvXlsxSeparators = Variables.SELECT_COMMA_SEP
+                Variables.CsvXlsxDataType = Variables.DATA_TYPE_RAW
+                Click(s.Form.pct_StartReadData)
+                For i = 1 To 60
+                    Tick(s)
+                Next
+                Variables.CsvXlsxDataType = Variables.DATA_TYPE_RESCALED
+                For i = 1 To 60
+                    Tick(s)
+                Next
+                Click(s.Form.pct_StopReadData)
+                Dim lines = File.ReadAllLines(Directory.GetFiles(folder, "*.csv", SearchOption.AllDirectories).Single())
+                Assert.Equal({"23000", "§§§§", "§§§§", "49152", "§§§§"}, lines(61).Split(","c).Skip(1).Take(5))
+                Assert.Equal({"230", "§§§§", "§§§§", "-0.5", "§§§§"}, lines(121).Split(","c).Skip(1).Take(5))
+                Assert.Equal(12, lines(121).Split(","c).Length)
+            End Using
+        Finally
+            If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        End Try
+    End Sub
+
 End Class
