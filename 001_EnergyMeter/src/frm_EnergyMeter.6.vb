@@ -468,7 +468,9 @@ Partial Public Class frm_EnergyMeter
                         UpdateDataGridView()
                         UpdateCalibrationRegistersByFile()
                         UpdateDesignConfigurationRegistersByFile()
+                        Abort_Event = True
                         UpdateFormCheckBox()
+                        Abort_Event = False
                         ' The flag is reset only after all controls are filled, so any change
                         ' raised while filling them does not count as an edit.
                         Project_Modified = False  'Abilito, se ci saranno cambiamenti sarà aggiornato lo stato

@@ -19,6 +19,7 @@ Public Class FileJobsTests
         Using s As New MeterSession(noChip:=True)
             Edit(s.Form.txt_GainCurrentRMS, "1234")
             s.Form.chk_GainCurrentRMS.Checked = True
+            s.Form.chk_CalibrationCurrent.Checked = True
             s.Form.chk_VsagTst.Checked = True
             s.Form.cmb_PgaCh0.SelectedIndex = 1
             s.Form.cmb_MaxMin1SelectRegister.SelectedIndex = 5
@@ -28,7 +29,8 @@ Public Class FileJobsTests
             Assert.False(Variables.Project_Modified)
 
             Edit(s.Form.txt_GainCurrentRMS, "5")
-            s.Form.chk_GainCurrentRMS.Checked = False
+            ' A saved tick left ticked and one cleared must both come back from the file.
+            s.Form.chk_CalibrationCurrent.Checked = False
             s.Form.chk_VsagTst.Checked = False
             s.Form.cmb_PgaCh0.SelectedIndex = 2
             s.Form.cmb_MaxMin1SelectRegister.SelectedIndex = 0
@@ -38,6 +40,7 @@ Public Class FileJobsTests
             Assert.Equal("1234", s.Form.txt_GainCurrentRMS.Text)
             Assert.Equal("0x04D2", s.Form.dgv_AllRegisters.Item(3, 24).Value)
             Assert.True(s.Form.chk_GainCurrentRMS.Checked)
+            Assert.True(s.Form.chk_CalibrationCurrent.Checked)
             Assert.True(s.Form.chk_VsagTst.Checked)
             Assert.Equal(1, s.Form.cmb_PgaCh0.SelectedIndex)
             Assert.Equal(5, s.Form.cmb_MaxMin1SelectRegister.SelectedIndex)
@@ -48,6 +51,7 @@ Public Class FileJobsTests
             Edit(s.Form.txt_GainCurrentRMS, "5")
             Assert.Empty(MeterSession.Answering(DialogResult.Cancel, AddressOf s.Form.smnu_SaveFile.PerformClick))
             Assert.Contains("<RegValue>0x0005</RegValue>", IO.File.ReadAllText(file))
+            Assert.Contains("<CheckboxCalibrationRegisters>1</CheckboxCalibrationRegisters>", IO.File.ReadAllText(file))
             Assert.False(Variables.Project_Modified)
             Edit(s.Form.txt_GainCurrentRMS, "6")
             Assert.Equal({"Warnings", "Open Registers configuration"}, MeterSession.Answering(DialogResult.No, AddressOf s.Form.smnu_OpenFile.PerformClick))
