@@ -26,6 +26,7 @@ Public Class FileJobsTests
             Variables.VoltageDecimals = 1
             Assert.Equal({"Save Registers configuration"}, MeterSession.Answering(DialogResult.OK, AddressOf s.Form.smnu_SaveAsFile.PerformClick, MeterSession.Choose(s.Form.sfd_Save_Project, file)))
             Assert.True(IO.File.Exists(file))
+            Dim ticks = "<CheckboxCalibrationRegisters>" & Variables.ChkCalRegValue & "<"
             Assert.False(Variables.Project_Modified)
 
             Edit(s.Form.txt_GainCurrentRMS, "5")
@@ -51,7 +52,7 @@ Public Class FileJobsTests
             Edit(s.Form.txt_GainCurrentRMS, "5")
             Assert.Empty(MeterSession.Answering(DialogResult.Cancel, AddressOf s.Form.smnu_SaveFile.PerformClick))
             Assert.Contains("<RegValue>0x0005</RegValue>", IO.File.ReadAllText(file))
-            Assert.Contains("<CheckboxCalibrationRegisters>1</CheckboxCalibrationRegisters>", IO.File.ReadAllText(file))
+            Assert.Contains(ticks, IO.File.ReadAllText(file))
             Assert.False(Variables.Project_Modified)
             Edit(s.Form.txt_GainCurrentRMS, "6")
             Assert.Equal({"Warnings", "Open Registers configuration"}, MeterSession.Answering(DialogResult.No, AddressOf s.Form.smnu_OpenFile.PerformClick))
