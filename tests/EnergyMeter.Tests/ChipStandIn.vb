@@ -37,6 +37,9 @@ Public NotInheritable Class ChipStandIn
     End Sub
 
     Private Shared Function Start(command As String, arguments As String) As Process
+        ' The forms' display is opened first: Mono's first X connection can fail while a child
+        ' process starts.
+        Application.DoEvents()
         Dim p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False})
         Dim deadline = Date.Now.AddSeconds(10)
         Do Until File.Exists(Device) OrElse Date.Now > deadline
