@@ -391,9 +391,9 @@ Not_Founded_COM:
     ''' </summary>
     Public Shared Function Wait_Answer(ByVal Data_Lenght As Byte) As Boolean
         Dim Waiting_time As Double
-        ' Deadline is in milliseconds since midnight; at 10:00 with a 500 ms timeout that is
-        ' 36,000,000 + 500 = 36,000,500.
-        Waiting_time = My.Computer.Clock.LocalTime().TimeOfDay.TotalMilliseconds + Protocol_TimeOut
+        ' Deadline is in milliseconds of UTC time counted from year 1, so it does not wrap at
+        ' midnight.
+        Waiting_time = My.Computer.Clock.GmtTime().Ticks / TimeSpan.TicksPerMillisecond + Protocol_TimeOut
 
         Do
             Application.DoEvents()
@@ -401,7 +401,7 @@ Not_Founded_COM:
             If Counter_DataIn >= Data_Lenght Then Exit Do
 
             ' Wait MCex Answer for this time
-        Loop While My.Computer.Clock.LocalTime().TimeOfDay.TotalMilliseconds < Waiting_time
+        Loop While My.Computer.Clock.GmtTime().Ticks / TimeSpan.TicksPerMillisecond < Waiting_time
 
         Return True
     End Function
@@ -589,7 +589,7 @@ Not_Founded_COM:
         Clear_Buffer_DataOut()  ' Clear TX_Buffer
 
         Protocol_DataOut(0) = &HA5          'Header(1)
-        Protocol_DataOut(1) = &H5           'NumByte(2)
+        Protocol_DataOut(1) = &H6           'NumByte(2)
         Protocol_DataOut(2) = &H42          'CommandCode(3)
         ' Only the high byte of Address is sent here; the low byte is not part of this frame.
         Protocol_DataOut(3) = (Address >> 8) And &HFF      'Data=Add_H_EEprom

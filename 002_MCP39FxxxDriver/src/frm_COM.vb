@@ -72,9 +72,8 @@ Public Class frm_COM
             End If
             '/*********** */
 
+            DeviceFounded = True
         End If
-
-        DeviceFounded = True
 
     End Sub
 
@@ -155,7 +154,7 @@ Public Class frm_COM
         ' Empty or non-numeric text becomes 500 and anything over 10000 becomes 10000, so with
         ' LostFocus the timeout stays within 500 to 10000.
         If IsNumeric(txt_TimeOut.Text) Then
-            If CInt(txt_TimeOut.Text) > 10000 Then
+            If CDbl(txt_TimeOut.Text) > 10000 Then
                 txt_TimeOut.Text = 10000UI
             End If
         Else

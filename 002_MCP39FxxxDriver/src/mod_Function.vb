@@ -146,7 +146,7 @@ Public Module mod_Function
 
                             ' Each byte is stored at its register address. With Address = &H06,
                             ' reply byte 2 lands in MCP39F511_Array(&H06).
-                            For loopCounter1 = 0 To ReadByte Step 1
+                            For loopCounter1 = 0 To ReadByte - 1 Step 1
                                 MCP39F511_Array(loopCounter1 + Address) = Protocol_DataIn(loopCounter1 + 2)
                             Next
                             Return True

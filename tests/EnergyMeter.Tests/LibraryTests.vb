@@ -50,6 +50,8 @@ Public Class LibraryTests
         Assert.Equal(New Byte() {&HA5, 4, &H53, &HFC}, Class_COM.Protocol_DataOut)
         Class_COM.Set_Cmd_FwRev_Request()
         Assert.Equal(CByte(&H42), Class_COM.Protocol_DataOut(7))
+        Class_COM.Set_Cmd_Read_EEprom()
+        Assert.Equal(Class_COM.Protocol_DataOut.Length, CInt(Class_COM.Protocol_DataOut(1)))
         Class_COM.Protocol_DataIn = New Byte() {6, 5, &H14, &HFA, 0}
         Assert.Equal(CByte((6 + 5 + &H14 + &HFA) Mod 256), Class_COM.Calc_Chk_In(4))
     End Sub

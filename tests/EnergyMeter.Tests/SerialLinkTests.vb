@@ -34,8 +34,11 @@ Public Class SerialLinkTests
 
             Class_COM.Address = &H6
             Class_COM.ReadByte = 2
+            Class_COM.MCP39F511_Array(8) = &H77
             Assert.True(Class_COM.Send_Cmd_ReadData_Request())
             Assert.Equal(&H59D8, Class_COM.MCP39F511_Array(6) + (CInt(Class_COM.MCP39F511_Array(7)) << 8))
+            ' The checksum after the block does not land in the next register.
+            Assert.Equal(CByte(&H77), Class_COM.MCP39F511_Array(8))
 
             window.cmd_CloseCOM.PerformClick()
             Assert.False(Class_COM.IsOpen_COM())
@@ -61,14 +64,18 @@ Public Class SerialLinkTests
 
     <Fact>
     Public Sub NoAnswerAfterThreeTriesIsDeviceNotFound()
+        Dim window As frm_COM
         Using New ChipStandIn(silent:=True)
-            Dim window = OpenPortWindow()
+            window = OpenPortWindow()
             window.cmd_OpenCOM.PerformClick()
             Assert.Equal(3, CountOf(window.txt_CMD_Type.Text, "REQUEST FW REV"))
             Assert.Contains("Device not found", window.txt_CMD_Type.Text)
             Assert.False(Class_COM.DeviceFounded)
             Assert.False(Class_COM.IsOpen_COM())
         End Using
+        ' With the line gone the listed port fails to open: no device either.
+        Assert.Equal({"COM Error"}, MeterSession.Answering(DialogResult.OK, AddressOf window.cmd_OpenCOM.PerformClick))
+        Assert.False(Class_COM.DeviceFounded)
     End Sub
 
     <Fact>
