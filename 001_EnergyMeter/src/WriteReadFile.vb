@@ -555,7 +555,7 @@ Module WriteReadFile
         End If
 
         Dim doc As SpreadsheetDocument = Nothing
-        Dim document As SpreadsheetDocument = SpreadsheetDocument.Open(FileNameFullPath, True)
+        Using document As SpreadsheetDocument = SpreadsheetDocument.Open(FileNameFullPath, True)
 
         Dim wbPart As WorkbookPart = document.WorkbookPart
         ' The workbook must contain a sheet named "MCP39F511"; otherwise ArgumentException is
@@ -585,12 +585,11 @@ Module WriteReadFile
                     newCell.DataType = CellValues.String
                     newCell.CellValue = New CellValue(newVar.ToString())
                 Else
-                    ' Every column after the first becomes a number when it parses as one. CInt
-                    ' rounds to the nearest whole number, halves to even, so "230.7" is stored as
-                    ' 231. A value beyond the Int32 range throws OverflowException.
+                    ' Every column after the first becomes a number when it parses as one, with
+                    ' its decimals, so "230.7" is stored as 230.7.
                     If IsNumeric(newVar.ToString().Trim()) Then
                         newCell.DataType = CellValues.Number
-                        newCell.CellValue = New CellValue(CInt(newVar.ToString().Trim()))
+                        newCell.CellValue = New CellValue(CDbl(newVar.ToString().Trim()))
                     Else
                         newCell.DataType = CellValues.String
                         newCell.CellValue = New CellValue(newVar.ToString().Trim())
@@ -605,6 +604,7 @@ Module WriteReadFile
         ' Save the workbook.
         wbPart.Workbook.Save()
         document.Close()
+        End Using
 
         Return ""
     End Function

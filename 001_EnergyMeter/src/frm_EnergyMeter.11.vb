@@ -25,6 +25,7 @@ Partial Public Class frm_EnergyMeter
         If Asc(e.KeyChar) = 13 Then
             For I = 0 To UBound(CalibRegTextBox)
                 If DesignConfRegTextBox(I).Name = DirectCast(sender, TextBox).Name Then
+                    If DesignConfRegTextBox(I).Text = "" Then Exit Sub
                     ' Box 0 holds the packed value of boxes 1 to 3, so each case label is the box
                     ' index minus one. Labels 0 to 2 are byte fields, labels 3, 5 and 6 are 32-bit
                     ' fields, and the rest are 16-bit fields.
@@ -59,6 +60,8 @@ Partial Public Class frm_EnergyMeter
                 ' A minus sign is removed rather than rejected, so "-5" becomes 5. The CUInt and
                 ' CUShort conversions below need non-negative text.
                 If InStr(1, DesignConfRegTextBox(I).Text, "-") > 0 Then DesignConfRegTextBox(I).Text = Replace(DesignConfRegTextBox(I).Text, "-", "")
+                ' CDbl cannot parse an empty box, so the register keeps its previous value.
+                If DesignConfRegTextBox(I).Text = "" Then Exit Sub
 
                 Select Case I - 1
                     Case 0, 1, 2
@@ -356,6 +359,8 @@ Partial Public Class frm_EnergyMeter
     Private Sub txt_VrefCal_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txt_VrefCal.LostFocus
 
         If InStr(1, txt_VrefCal.Text, "-") > 0 Then txt_VrefCal.Text = Replace(txt_VrefCal.Text, "-", "")
+        ' CDbl cannot parse an empty box, so the register keeps its previous value.
+        If txt_VrefCal.Text = "" Then Exit Sub
         If CDbl(txt_VrefCal.Text) > &HFF Then txt_VrefCal.Text = &HFF
 
         ' The field is cleared first so a smaller value does not keep old bits.
@@ -377,6 +382,7 @@ Partial Public Class frm_EnergyMeter
         End If
         ' Enter only clamps to 255. The register is updated when the box loses focus.
         If Asc(e.KeyChar) = 13 Then
+            If txt_VrefCal.Text = "" Then Exit Sub
             If CDbl(txt_VrefCal.Text) > &HFF Then txt_VrefCal.Text = &HFF
             Project_Modified = True
         End If

@@ -110,8 +110,7 @@ Partial Public Class frm_EnergyMeter
 
 
     ''' <summary>
-    ''' e.Cancel is never set here, so the form always closes, whether or not the save dialog is
-    ''' used.
+    ''' Cancel in the save prompt keeps the form open; Yes and No let it close.
     ''' </summary>
     Private Sub frm_EnergyMeter_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
@@ -124,6 +123,8 @@ Partial Public Class frm_EnergyMeter
             If Kariok = vbYes Then
                 ' Open the saveas Dialog and Save the Modified project.
                 Open_SaveFileDialog()
+            ElseIf Kariok = vbCancel Then
+                e.Cancel = True
             End If
         End If
 

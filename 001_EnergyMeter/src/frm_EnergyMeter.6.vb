@@ -106,7 +106,7 @@ Partial Public Class frm_EnergyMeter
         ' ToInt16 in base 16 reads the pattern as two's complement, e.g. "FFFF" gives -1.
         Converted16Bit = Convert.ToInt16(TempString, 16)
         CalibRegTextBox(7).Text = CStr(Converted16Bit)
-        CheckNegativeNumber = (Converted16Bit And &H8000) > 0
+        CheckNegativeNumber = (Converted16Bit And &H8000S) > 0
         If CheckNegativeNumber Then
             CalibRegTextBox(7).Text = "-" & CStr(Converted16Bit)
         End If
@@ -114,7 +114,7 @@ Partial Public Class frm_EnergyMeter
         TempString = TempString.Remove(0, 2)
         Converted16Bit = Convert.ToInt16(TempString, 16)
         CalibRegTextBox(8).Text = CStr(Converted16Bit)
-        CheckNegativeNumber = (Converted16Bit And &H8000) > 0
+        CheckNegativeNumber = (Converted16Bit And &H8000S) > 0
         If CheckNegativeNumber Then
             CalibRegTextBox(8).Text = "-" & CStr(Converted16Bit)
         End If

@@ -70,9 +70,8 @@ Partial Class frm_EnergyMeter
             Case System.Windows.Forms.DialogResult.OK
                 Project_Full_Path = sfd_Save_Project.FileName
                 Project_Path_Name = Path.GetDirectoryName(sfd_Save_Project.FileName)
-                ' Strips the directory and its separator, e.g. full path "D:\cfg\meter.xml" with
-                ' directory "D:\cfg" (6 chars) removes 7 chars, leaving "meter.xml".
-                Project_File_Name = Project_Full_Path.Remove(0, Project_Path_Name.Length + 1)
+                ' The name without its directory, e.g. "meter.xml" from "D:\cfg\meter.xml".
+                Project_File_Name = Path.GetFileName(Project_Full_Path)
 
                 Project_Modified = False
                 If Not WriteXmlFileMCP39F511(Project_Full_Path, False) Then

@@ -27,6 +27,8 @@ Partial Public Class frm_EnergyMeter
         Dim TempPowerFactor As Integer
         Dim ActivePowerSign As Boolean
         Dim ReactivePowerSign As Boolean
+        ' One reading of the clock, so hour, minute and second come from the same instant.
+        Dim TickTime As DateTime = DateTime.Now
                 
         ' When polling is switched off, the timer is left stopped and nothing is read. Polling
         ' only resumes when the timer is enabled again.
@@ -51,8 +53,8 @@ Partial Public Class frm_EnergyMeter
                 With RawData_Array(IndexRawDataArray)
                     ' Seconds since midnight, 0 to 86399. For example, 13:05:07 gives 13*3600 +
                     ' 5*60 + 7 = 47107.
-                    .TimeStampSecToDay = CUInt((DateTime.Now.Hour * 3600) + (DateTime.Now.Minute * 60) + DateTime.Now.Second)               'In seconds : range 86400
-                    .TimeStamp = Format(DateTime.Now.Hour, "00") & ":" & Format(DateTime.Now.Minute, "00") & ":" & Format(DateTime.Now.Second, "00")
+                    .TimeStampSecToDay = CUInt((TickTime.Hour * 3600) + (TickTime.Minute * 60) + TickTime.Second)               'In seconds : range 86400
+                    .TimeStamp = Format(TickTime.Hour, "00") & ":" & Format(TickTime.Minute, "00") & ":" & Format(TickTime.Second, "00")
                 End With
 
                 ' The rescaled buffer carries the same timestamp, so both rows at one index
@@ -65,8 +67,8 @@ Partial Public Class frm_EnergyMeter
             Case SampleRate.OneSec, SampleRate.half_sec
                 If SaveDataArray Then
                     With RawData_Array(IndexRawDataArray)
-                        .TimeStampSecToDay = CUInt((DateTime.Now.Hour * 3600) + (DateTime.Now.Minute * 60) + DateTime.Now.Second)               'In seconds : range 86400
-                        .TimeStamp = Format(DateTime.Now.Hour, "00") & ":" & Format(DateTime.Now.Minute, "00") & ":" & Format(DateTime.Now.Second, "00")
+                        .TimeStampSecToDay = CUInt((TickTime.Hour * 3600) + (TickTime.Minute * 60) + TickTime.Second)               'In seconds : range 86400
+                        .TimeStamp = Format(TickTime.Hour, "00") & ":" & Format(TickTime.Minute, "00") & ":" & Format(TickTime.Second, "00")
                     End With
 
                     With RescaledData_Array(IndexRawDataArray)
@@ -350,13 +352,13 @@ Partial Public Class frm_EnergyMeter
         ' Reactive power is drawn as series 2 of the power chart and shares its Y axis with active
         ' and apparent power.
         If Not ReactivePowerSign Then
-            If Temp4 * -1 \ (10 ^ ActivePowerDecimals) - 100 < chrt_Power.ChartAreas(0).AxisY.Minimum Then ' On verrouille la courbe sur le min-max sinon on vois les fluctuations du graphe dans un cadre fixe
-                chrt_Power.ChartAreas(0).AxisY.Minimum = Temp4 * -1 \ (10 ^ ActivePowerDecimals) - 200
+            If Temp4 * -1 \ (10 ^ ReactivePowerDecimals) - 100 < chrt_Power.ChartAreas(0).AxisY.Minimum Then ' On verrouille la courbe sur le min-max sinon on vois les fluctuations du graphe dans un cadre fixe
+                chrt_Power.ChartAreas(0).AxisY.Minimum = Temp4 * -1 \ (10 ^ ReactivePowerDecimals) - 200
             End If
         chrt_Power.Series(2).Points.AddXY(Chart_x_Value, Temp4 / (10 ^ ReactivePowerDecimals) * -1)   ' Add the new y data to the series.      '[2] -> Reactive Power
         Else
-        If CShort(Temp4 \ (10 ^ ActivePowerDecimals)) + 100 > chrt_Power.ChartAreas(0).AxisY.Maximum Then   ' On verrouille la courbe sur le min-max sinon on vois les fluctuations du graphe dans un cadre fixe
-            chrt_Power.ChartAreas(0).AxisY.Maximum = CShort(Temp4 \ (10 ^ ActivePowerDecimals)) + 200
+        If CShort(Temp4 \ (10 ^ ReactivePowerDecimals)) + 100 > chrt_Power.ChartAreas(0).AxisY.Maximum Then   ' On verrouille la courbe sur le min-max sinon on vois les fluctuations du graphe dans un cadre fixe
+            chrt_Power.ChartAreas(0).AxisY.Maximum = CShort(Temp4 \ (10 ^ ReactivePowerDecimals)) + 200
         End If
         chrt_Power.Series(2).Points.AddXY(Chart_x_Value, Temp4 / (10 ^ ReactivePowerDecimals))  ' Add the new y data to the series.      '[2] -> Reactive Power
         End If
@@ -394,8 +396,8 @@ Partial Public Class frm_EnergyMeter
         End Select
 
         'Apis of the chart is limit to resize under 1 scale => -200=>200
-        If CShort(Temp4 \ (10 ^ ActivePowerDecimals)) + 100 > chrt_Power.ChartAreas(0).AxisY.Maximum Then    ' On verrouille la courbe sur le min-max sinon on vois les fluctuations du graphe dans un cadre fixe
-            chrt_Power.ChartAreas(0).AxisY.Maximum = CShort(Temp4 \ (10 ^ ActivePowerDecimals)) + 100
+        If CShort(Temp4 \ (10 ^ ApparentPowerDecimals)) + 100 > chrt_Power.ChartAreas(0).AxisY.Maximum Then    ' On verrouille la courbe sur le min-max sinon on vois les fluctuations du graphe dans un cadre fixe
+            chrt_Power.ChartAreas(0).AxisY.Maximum = CShort(Temp4 \ (10 ^ ApparentPowerDecimals)) + 100
         End If
         ' Series 0 is apparent power, series 1 is active power and series 2 is reactive power.
         chrt_Power.Series(0).Points.AddXY(Chart_x_Value, Temp4 / (10 ^ ApparentPowerDecimals)) ' Add the new y data to the series.          '[0] -> Apparent Power  (Orange Color)
@@ -415,6 +417,8 @@ Partial Public Class frm_EnergyMeter
         If chrt_Power.Series(0).Points.Count > 25 Then
             chrt_Power.Series(0).Points.RemoveAt(0)                      ' Remove the data value at the first index.
         End If
+        If chrt_Power.Series(1).Points.Count > 25 Then chrt_Power.Series(1).Points.RemoveAt(0)
+        If chrt_Power.Series(2).Points.Count > 25 Then chrt_Power.Series(2).Points.RemoveAt(0)
 
         ' After 25 samples, the X axis scrolls to show the last 25 positions. For example, with
         ' Chart_x_Value = 30 it spans 6 to 31.
@@ -455,6 +459,7 @@ Partial Public Class frm_EnergyMeter
         End Select
 
         'Add the values to the graph
+        chrt_Energy.Series(0).Points.Clear()
         chrt_Energy.Series(0).Points.AddXY(1, Temp8 / 3600)  '1 cause 1 bar
 
 
@@ -481,6 +486,7 @@ Partial Public Class frm_EnergyMeter
         End Select
 
         'Add the values to the graph
+        chrt_Energy.Series(1).Points.Clear()
         chrt_Energy.Series(1).Points.AddXY(1, Temp8 / 3600)
 
 
@@ -507,6 +513,7 @@ Partial Public Class frm_EnergyMeter
         End Select
 
         'Add the values to the graph
+        chrt_Energy.Series(2).Points.Clear()
         chrt_Energy.Series(2).Points.AddXY(1, Temp8 / 3600)
 
 
@@ -533,6 +540,7 @@ Partial Public Class frm_EnergyMeter
         End Select
 
         'Add the values to the graph
+        chrt_Energy.Series(3).Points.Clear()
         chrt_Energy.Series(3).Points.AddXY(1, Temp8 / 3600)
 
         '---------------------------------------------- 

@@ -15,9 +15,9 @@ Partial Public Class frm_EnergyMeter
 
 
     ''' <summary>
-    ''' The scaled value is a whole number in units of the chosen decimal place, so only
-    ''' PowerFactorDecimals 0 to 3 produce text in string mode. Any other setting returns an empty
-    ''' string. In the non-string mode the number is returned unformatted.
+    ''' The scaled value is a whole number of thousandths, shown with PowerFactorDecimals decimals;
+    ''' only 0 to 3 produce text in string mode. Any other setting returns an empty string. In the
+    ''' non-string mode the number is returned unformatted.
     ''' </summary>
     Private Function CalcPowerFactor(ByVal PowerFactor As Integer, ByVal StringFormat As Boolean) As String
 
@@ -35,18 +35,18 @@ Partial Public Class frm_EnergyMeter
             If StringFormat Then
                 Select Case Variables.PowerFactorDecimals
                     Case 0
-                        Return "-" & (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0")
+                        Return "-" & (PowerFactor / 1000).ToString("0")
                     Case 1
-                        Return "-" & (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0.0")
+                        Return "-" & (PowerFactor / 1000).ToString("0.0")
                     Case 2
-                        Return "-" & (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0.00")
+                        Return "-" & (PowerFactor / 1000).ToString("0.00")
                     Case 3
-                        Return "-" & (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0.000")
+                        Return "-" & (PowerFactor / 1000).ToString("0.000")
                     Case Else
                         Return ""
                 End Select
             Else
-                Return "-" & PowerFactor / 10 ^ Variables.PowerFactorDecimals
+                Return "-" & PowerFactor / 1000
             End If
         Else
             PowerFactor = PowerFactor * 3051
@@ -54,18 +54,18 @@ Partial Public Class frm_EnergyMeter
             If StringFormat Then
                 Select Case Variables.PowerFactorDecimals
                     Case 0
-                        Return (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0")
+                        Return (PowerFactor / 1000).ToString("0")
                     Case 1
-                        Return (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0.0")
+                        Return (PowerFactor / 1000).ToString("0.0")
                     Case 2
-                        Return (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0.00")
+                        Return (PowerFactor / 1000).ToString("0.00")
                     Case 3
-                        Return (PowerFactor / 10 ^ Variables.PowerFactorDecimals).ToString("0.000")
+                        Return (PowerFactor / 1000).ToString("0.000")
                     Case Else
                         Return ""
                 End Select
             Else
-                Return PowerFactor / 10 ^ Variables.PowerFactorDecimals
+                Return PowerFactor / 1000
             End If
         End If
     End Function

@@ -168,8 +168,6 @@ Public Class frm_ReadCsvData
                 ' leaves the title as it is.
                 Open_Cvs_Path_Name = Path.GetDirectoryName(ofd_CsvFile.FileName)
                 Open_Cvs_File_Name = Path.GetFileName(ofd_CsvFile.FileName)
-                ' Change form declaration
-                Me.Text = FormTitle + " - File opened: " + Open_Cvs_Full_Path
                 ' Actually, is possible that file open is the same as the file now saving.
                 If StrComp(Open_Cvs_File_Name, Date.Now.Year.ToString("0000") + Date.Now.Month.ToString("00") + Date.Now.Day.ToString("00") + ".csv", Microsoft.VisualBasic.CompareMethod.Text) = 0 Then
                     ' Is the same file open, verify If the file is in use
@@ -183,6 +181,8 @@ Public Class frm_ReadCsvData
                         Exit Sub
                     End If
                 End If
+                ' Change form declaration
+                Me.Text = FormTitle + " - File opened: " + Open_Cvs_Full_Path
                 ' It is possible to read the file
                 If Not ReadCsvDataFromFile(Open_Cvs_Full_Path) Then
                     ' File Cvs corrupted
@@ -231,14 +231,16 @@ Public Class frm_ReadCsvData
         ' Inside this function the parameter Path hides System.IO.Path, so the name means the file
         ' path string here. Columns are read as 0 time, 1 voltage, 2 current, 5 apparent power, 6
         ' active power and 7 reactive power; all other columns are ignored. The first row read is
-        ' taken as a header, and the function returns True on every path that completes.
+        ' taken as a header. A file that cannot be read, or a value that does not convert, returns
+        ' False.
         Dim CurrentRow As String()
         Dim CurrentField As String
         Dim CurrentCol As UShort = 0
-        Dim CurrentLine As UShort = 0
+        Dim CurrentLine As Integer = 0
         Dim CurrentTime As Date
         ' Clear previous graph
         ClearGraph()
+        Try
         Using MyReader As New TextFieldParser(Path)
             ' Read the entire cvs file
             MyReader.TextFieldType = FieldType.Delimited
@@ -386,6 +388,9 @@ Public Class frm_ReadCsvData
                 End Try
             End While
         End Using
+        Catch ex As Exception
+            Return False
+        End Try
         ' Return success
         Return True
     End Function

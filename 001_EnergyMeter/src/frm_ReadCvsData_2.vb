@@ -145,8 +145,6 @@ Public Class frm_ReadCvsData_2
                     Open_Cvs_Full_Path = ofd_CsvFile.FileName
                     Open_Cvs_Path_Name = Path.GetDirectoryName(ofd_CsvFile.FileName)
                     Open_Cvs_File_Name = Path.GetFileName(ofd_CsvFile.FileName)
-                    ' The title shows the full path of the file being plotted.
-                    Me.Text = FormTitle & " - File opened: " & Open_Cvs_Full_Path
                     ' Today's log is named yyyyMMdd.csv, for example 20240105.csv for 5 January
                     ' 2024. It is refused while a register reading is in progress.
                     If StrComp(Open_Cvs_File_Name, Now.Year.ToString("0000") & Now.Month.ToString("00") & Now.Day.ToString("00") & ".csv", Microsoft.VisualBasic.CompareMethod.Text) = 0 Then
@@ -156,6 +154,8 @@ Public Class frm_ReadCvsData_2
                             Exit Sub
                         End If
                     End If
+                    ' The title shows the full path of the file being plotted.
+                    Me.Text = FormTitle & " - File opened: " & Open_Cvs_Full_Path
                     If ReadCsvDataFromFile(Open_Cvs_Full_Path) = False Then
                         MsgBox("Reading error, file corrupted", MsgBoxStyle.Critical, "Error")
                         Failed_OpenCvsFile()
@@ -191,7 +191,7 @@ Public Class frm_ReadCvsData_2
     ''' </summary>
     Public Function ReadCsvDataFromFile(ByVal Path As String) As Boolean
         Dim Count As UShort
-        Dim CountLine As UShort
+        Dim CountLine As Integer
         Dim LineRead As String
         Dim BufferDataDate As Date
 
@@ -200,6 +200,7 @@ Public Class frm_ReadCvsData_2
         '
         ClearGraph()
         '
+        Try
         Using Reader As New FileIO.TextFieldParser(Path)
 
             Reader.TextFieldType = FileIO.FieldType.Delimited
@@ -262,8 +263,7 @@ Public Class frm_ReadCvsData_2
                                         Else
                                             ' The raw counter is divided by 3600. For example,
                                             ' 7200 plots 2. CULng accepts only values that fit an
-                                            ' unsigned long; other values raise an exception that
-                                            ' the Catch below does not handle.
+                                            ' unsigned long; other values fail the whole file.
                                             chrt_Energy.Series(0).Points.AddXY(1.0, CULng(LineRead) / (60 * 60))
                                         End If
                                     End If
@@ -296,8 +296,7 @@ Public Class frm_ReadCvsData_2
                             Count = Count + 1
                         Next
                     End If
-                    ' CountLine is a UShort, so a file of more than 65535 lines overflows it. A
-                    ' malformed line goes to the Catch before this step and is not counted, so if
+                    ' A malformed line goes to the Catch before this step and is not counted, so if
                     ' the header is malformed the next line is skipped as the header.
                     CountLine = CountLine + 1
                 Catch ex As FileIO.MalformedLineException
@@ -307,6 +306,11 @@ Public Class frm_ReadCvsData_2
                 End Try
             End While
         End Using
+        Catch ex As Exception
+            ' A file that cannot be read, or a value that does not convert, is reported as a
+            ' failure.
+            Return (False)
+        End Try
         Return (True)
 
     End Function

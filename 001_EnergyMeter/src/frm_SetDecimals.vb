@@ -133,6 +133,8 @@ Public Class frm_SetDecimals
                     DecimalsTextBox(Counter).Text = Replace(DecimalsTextBox(Counter).Text, "-", "")
                     Project_Modified = True
                 End If
+                ' CDbl cannot parse an empty box, so the setting keeps its previous value.
+                If DecimalsTextBox(Counter).Text = "" Then Exit For
                 ' Values above 3 are clamped, so a typed "7" becomes "3" before it is saved.
                 If CDbl(DecimalsTextBox(Counter).Text) > 3 Then DecimalsTextBox(Counter).Text = 3
 
@@ -163,6 +165,7 @@ Public Class frm_SetDecimals
             For Counter = 0 To UBound(DecimalsTextBox)
                 If DecimalsTextBox(Counter).Name = CType(sender, TextBox).Name Then
 
+                    If DecimalsTextBox(Counter).Text = "" Then Exit For
                     If CDbl(DecimalsTextBox(Counter).Text) > 3 Then DecimalsTextBox(Counter).Text = 3
                     SaveData(Counter)
                 End If

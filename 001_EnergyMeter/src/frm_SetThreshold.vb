@@ -151,6 +151,9 @@ Public Class frm_SetThreshold
     ''' </summary>
     Private Function SaveData(ByVal Index As UShort) As Boolean
 
+        ' CDbl cannot parse an empty box, so the register keeps its previous value.
+        If ThresholdRegTextBox(Index).Text = "" Then Return True
+
         With frm_EnergyMeter
 
             Select Case Index
@@ -245,16 +248,16 @@ Public Class frm_SetThreshold
             Variables.MCP39F511_Array(46).RegValue = "0x" + Value.ToString("X4")
 
 
-            ' Each byte is widened with CInt before shifting, so the shifts by 16 and 24 act on a
-            ' 32-bit value.
-            Value32 = CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 4)) + (CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 5)) << 8) + (CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 6)) << 16) + (CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 7)) << 24)
+            ' Each byte is widened with CUInt before shifting, so the shifts by 16 and 24 act on an
+            ' unsigned 32-bit value.
+            Value32 = CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 4)) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 5)) << 8) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 6)) << 16) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 7)) << 24)
             ThresholdRegTextBox(2).Text = Value32
 
             .dgv_AllRegisters.Item(3, 47).Value = "0x" + Value32.ToString("X8")
             Variables.MCP39F511_Array(47).RegValue = "0x" + Value32.ToString("X8")
 
 
-            Value32 = CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 8)) + (CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 9)) << 8) + (CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 10)) << 16) + (CInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 11)) << 24)
+            Value32 = CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 8)) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 9)) << 8) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 10)) << 16) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.thresholds + 11)) << 24)
             ThresholdRegTextBox(3).Text = Value32
 
 

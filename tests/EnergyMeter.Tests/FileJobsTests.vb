@@ -18,6 +18,7 @@ Public Class FileJobsTests
         Dim file = Path.Combine(Path.GetTempPath(), "meter-" & Guid.NewGuid().ToString("N") & ".xml")
         Using s As New MeterSession(noChip:=True)
             Edit(s.Form.txt_GainCurrentRMS, "1234")
+            Edit(s.Form.txt_PhaseCompensation, "-3")
             s.Form.chk_GainCurrentRMS.Checked = True
             s.Form.chk_CalibrationCurrent.Checked = True
             s.Form.chk_VsagTst.Checked = True
@@ -39,6 +40,7 @@ Public Class FileJobsTests
             Assert.Equal({"Warnings"}, MeterSession.Answering(DialogResult.No, AddressOf s.Form.smnu_OpenFile.PerformClick, Nothing, MeterSession.Choose(s.Form.ofd_Open_Project, file)).Take(1))
 
             Assert.Equal("1234", s.Form.txt_GainCurrentRMS.Text)
+            Assert.Equal("-3", s.Form.txt_PhaseCompensation.Text)
             Assert.Equal("0x04D2", s.Form.dgv_AllRegisters.Item(3, 24).Value)
             Assert.True(s.Form.chk_GainCurrentRMS.Checked)
             Assert.True(s.Form.chk_CalibrationCurrent.Checked)
@@ -67,6 +69,8 @@ Public Class FileJobsTests
         Using s As New MeterSession(noChip:=True)
             Edit(s.Form.txt_GainCurrentRMS, "7")
             Assert.True(Variables.Project_Modified)
+            Assert.Equal({"Warnings"}, MeterSession.Answering(DialogResult.Cancel, AddressOf s.Form.smnu_Exit.PerformClick))
+            Assert.True(s.Form.Visible)
             Assert.Equal({"Warnings"}, MeterSession.Answering(DialogResult.No, AddressOf s.Form.smnu_Exit.PerformClick))
             Assert.False(s.Form.Visible)
         End Using
@@ -86,11 +90,19 @@ Public Class FileJobsTests
             MeterSession.LeaveBox(window.txt_CurrentDecimals)
             Assert.Equal(1, Variables.CurrentDecimals)
             Assert.True(Variables.Project_Modified)
+            ' An emptied box keeps its setting, on Enter and on leaving it.
+            window.txt_FrequencyDecimals.Text = ""
+            MeterSession.Type(window.txt_FrequencyDecimals, ControlChars.Cr)
+            MeterSession.LeaveBox(window.txt_FrequencyDecimals)
+            Assert.Equal(3, Variables.FrequencyDecimals)
+            window.txt_PowerFactorDecimals.Text = "2"
+            MeterSession.LeaveBox(window.txt_PowerFactorDecimals)
 
             s.Form.cmd_StartReadReg.PerformClick()
             MeterSession.WaitFor(Function() s.Form.txt_Vrms.Text <> "-")
             Assert.Equal("23", s.Form.txt_Vrms.Text)
             Assert.Equal("123.4", s.Form.txt_Irms.Text)
+            Assert.Equal("0.98", s.Form.txt_PF.Text)
             window.Dispose()
         End Using
     End Sub

@@ -37,6 +37,19 @@ Public Class GraphAndLoggingTests
             Assert.Equal(500.0, LastY(s.Form.chrt_Energy, 0))
             Assert.Equal({"Notice"}, MeterSession.Answering(DialogResult.OK, Sub() Click(s.Form.pct_Trash)))
 
+            ' Each power axis follows its own decimals; the charts keep their last points only.
+            Dim power = s.Form.chrt_Power
+            Variables.ReactivePowerDecimals = 0
+            Tick(s)
+            Assert.True(power.ChartAreas(0).AxisY.Maximum >= LastY(power, 2))
+            Variables.ApparentPowerDecimals = 0
+            For i = 1 To 26
+                Tick(s)
+            Next
+            Assert.True(power.ChartAreas(0).AxisY.Maximum >= LastY(power, 0))
+            Assert.Equal({25, 25, 25}, {power.Series(0).Points.Count, power.Series(1).Points.Count, power.Series(2).Points.Count})
+            Assert.Equal(1, s.Form.chrt_Energy.Series(3).Points.Count)
+
             Click(s.Form.pct_StopReadData)
             MeterSession.WaitFor(Function() Not s.Form.tmr_ReadRegistersForGraph.Enabled)
             Click(s.Form.pct_Trash)
@@ -92,7 +105,7 @@ Public Class GraphAndLoggingTests
                 Using book = SpreadsheetDocument.Open(day & ".xlsx", False)
                     Dim rows = book.WorkbookPart.WorksheetParts.First().Worksheet.Descendants(Of Row)().ToList()
                     Assert.Equal(121, rows.Count)
-                    Assert.Equal({"230", "1"}, rows(120).Elements(Of Cell)().Skip(2).Take(2).Select(Function(c) c.CellValue.Text))
+                    Assert.Equal({"230", "1.234"}, rows(120).Elements(Of Cell)().Skip(2).Take(2).Select(Function(c) c.CellValue.Text))
                     Assert.Equal("0", rows(120).Elements(Of Cell)().Last().CellValue.Text)
                 End Using
 
@@ -102,6 +115,12 @@ Public Class GraphAndLoggingTests
                 Assert.Equal(50.0, LastY(viewer.chrt_Power, 2))
                 Click(viewer.cmd_Trash)
                 Assert.Equal(1, viewer.chrt_Voltage.Series(0).Points.Count)
+
+                ' A full day logged every second.
+                Dim fullDay = Path.Combine(folder, "fullday.csv")
+                File.WriteAllLines(fullDay, lines.Take(1).Concat(Enumerable.Repeat(lines(61), 86400)))
+                Assert.Equal({"Open cvs file"}, MeterSession.Answering(DialogResult.OK, Sub() Click(viewer.pct_ReadCsvFile), MeterSession.Choose(viewer.ofd_CsvFile, fullDay)))
+                Assert.Equal(86401, viewer.chrt_Voltage.Series(0).Points.Count)
                 viewer.Dispose()
 
                 Click(s.Form.pct_RecallCsvData2)
@@ -110,6 +129,8 @@ Public Class GraphAndLoggingTests
                 Assert.Equal(50.0, LastY(viewer2.chrt_Frequency, 0))
                 Assert.Equal(0.98, LastY(viewer2.chrt_PowerFactor, 0))
                 Assert.Equal(500.0, LastY(viewer2.chrt_Energy, 0))
+                Assert.Equal({"Open cvs file"}, MeterSession.Answering(DialogResult.OK, Sub() Click(viewer2.pct_ReadCsvFile), MeterSession.Choose(viewer2.ofd_CsvFile, fullDay)))
+                Assert.Equal(86401, viewer2.chrt_Frequency.Series(0).Points.Count)
                 viewer2.Dispose()
             End Using
         Finally

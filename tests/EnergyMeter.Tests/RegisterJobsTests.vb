@@ -135,6 +135,13 @@ Public Class RegisterJobsTests
             Assert.Equal("0x000F0C14", s.Form.dgv_AllRegisters.Item(3, 36).Value)
             s.Form.txt_LineFrequencyReference.Text = "60000"
             MeterSession.LeaveBox(s.Form.txt_LineFrequencyReference)
+            ' An emptied box keeps its register, on Enter and on leaving it.
+            For Each box In {s.Form.txt_VoltageRange, s.Form.txt_VrefCal}
+                box.Text = ""
+                MeterSession.Type(box, ControlChars.Cr)
+                MeterSession.LeaveBox(box)
+            Next
+            Assert.Equal("0x000F0C14", s.Form.dgv_AllRegisters.Item(3, 36).Value)
 
             s.Form.chk_VrefExt.Checked = False
             s.Form.chk_ZcdPuls.Checked = True
@@ -208,6 +215,10 @@ Public Class RegisterJobsTests
             Assert.Equal("1023", window.txt_OverTemperatureLimit.Text)
             window.txt_OverCurrentLimit.Text = "123456"
             MeterSession.LeaveBox(window.txt_OverCurrentLimit)
+            window.txt_VoltageSagLimit.Text = ""
+            MeterSession.Type(window.txt_VoltageSagLimit, ControlChars.Cr)
+            MeterSession.LeaveBox(window.txt_VoltageSagLimit)
+            Assert.Equal("0x2710", s.Form.dgv_AllRegisters.Item(3, 45).Value)
             window.chk_OverTemperatureLimit.Checked = True
             window.chk_OverCurrentLimit.Checked = True
             window.cmd_WriteEventThreshold.PerformClick()
