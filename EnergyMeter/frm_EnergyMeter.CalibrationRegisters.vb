@@ -51,7 +51,7 @@ Partial Public Class frm_EnergyMeter
     End Sub
 
     Private Sub txt_CalibrationRegisters_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txt_ApparentPowerDivisor.KeyPress, txt_PhaseCompensation.KeyPress, txt_DcOffsetCurrent.KeyPress, txt_OffsetReactivePower.KeyPress, txt_OffsetActivePower.KeyPress, txt_OffsetCurrentRMS.KeyPress, txt_GainReactivePower.KeyPress, txt_GainActivePower.KeyPress, txt_GainVoltageRMS.KeyPress, txt_GainCurrentRMS.KeyPress
-        Dim Cntr_1, Cntr_2 As Integer
+        Dim Cntr_1 As Integer
 
         ' Keystroke filter. In the signed boxes (4-8) a minus is let through only into an empty
         ' box. In the unsigned boxes (0-3, 9) a minus is always swallowed.

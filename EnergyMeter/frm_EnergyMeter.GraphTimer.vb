@@ -2,7 +2,6 @@ Imports EnergyMeter.Variables
 
 Imports MCP39Fxxx_Driver.Class_COM
 
-Imports KeyBoardClass.ClassKeyBoard
 Imports System.IO.Ports
 Imports System.Threading
 Imports System.Windows.Forms.DataVisualization.Charting

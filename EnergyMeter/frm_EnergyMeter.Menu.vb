@@ -131,7 +131,6 @@ Partial Class frm_EnergyMeter
 #Region "Action Menu"
 
     Private Sub cmd_Trash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pct_Trash.Click
-        Dim x1 As UInt16
 
         ' Graph data can be reset only while reading is stopped.
         If ReadOutputRegistersInProgress = True Then
@@ -327,7 +326,6 @@ Partial Class frm_EnergyMeter
     End Sub
 
     Private Sub tmr_SaveTick_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles tmr_SaveTick.Tick
-        Dim x1 As UInt16
 
         ' While the graph timer is off, this tick does nothing and the save timer keeps running.
         If tmr_ReadRegistersForGraph.Enabled = False Then

@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.IO.Ports
 Imports System.Xml
 Imports System.Windows.Forms.DataVisualization.Charting
-Imports MCP39Fxxx_Driver.CommandResponse
 
 Partial Public Class frm_EnergyMeter
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,5 @@
 Imports System.Windows.Forms.DataVisualization.Charting
 Imports System.Math
-Imports MCP39Fxxx_Driver.MCP39Fxxx_Driver
 Imports DocumentFormat.OpenXml
 Imports DocumentFormat.OpenXml.Packaging
 

@@ -231,11 +231,6 @@ Public Class Class_COM
             Dim portes As String()
             Dim nom_port As String
             Dim i As Integer
-            Dim selectCom_index As Byte
-            Dim selectBaudRate_index As Byte
-            Dim selectData_index As Byte
-            Dim selectParity_index As Byte
-            Dim selectStop_index As Byte
 
             frmCOM.cmb_SelectCom.Items.Clear()  ' -> Eliminare tutti gli elementi nella Combo-Box
 
