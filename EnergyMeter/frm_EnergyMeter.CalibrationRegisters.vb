@@ -27,21 +27,21 @@ Partial Public Class frm_EnergyMeter
                         ' Unsigned registers drop every minus sign, so "-12" is stored as 12
                         ' rather than rejected.
                         If InStr(1, CalibRegTextBox(Cntr).Text, "-") > 0 Then CalibRegTextBox(Cntr).Text = Replace(CalibRegTextBox(Cntr).Text, "-", "")
-                        If CDbl(CalibRegTextBox(Cntr).Text) > 65535 Then CalibRegTextBox(Cntr).Text = 65535
-                        MCP39F511_Array(Cntr + 24).RegValue = "0x" + CUShort(CalibRegTextBox(Cntr).Text).ToString("X4")
-                        dgv_AllRegisters.Item(3, Cntr + 24).Value = "0x" + CUShort(CalibRegTextBox(Cntr).Text).ToString("X4")
+                        If CDbl(CalibRegTextBox(Cntr).Text) > MAX_16BIT_UNSIGNED Then CalibRegTextBox(Cntr).Text = MAX_16BIT_UNSIGNED
+                        MCP39F511_Array(Cntr + CALIBRATE_REGISTERS_OFFSET).RegValue = "0x" + CUShort(CalibRegTextBox(Cntr).Text).ToString("X4")
+                        dgv_AllRegisters.Item(3, Cntr + CALIBRATE_REGISTERS_OFFSET).Value = "0x" + CUShort(CalibRegTextBox(Cntr).Text).ToString("X4")
                     Case 4 To 6
-                        If CDbl(CalibRegTextBox(Cntr).Text) > 2147483647 Then CalibRegTextBox(Cntr).Text = 2147483647
-                        If CDbl(CalibRegTextBox(Cntr).Text) < -2147483648 Then CalibRegTextBox(Cntr).Text = -2147483648
+                        If CDbl(CalibRegTextBox(Cntr).Text) > MAX_32BIT_SIGNED_P Then CalibRegTextBox(Cntr).Text = MAX_32BIT_SIGNED_P
+                        If CDbl(CalibRegTextBox(Cntr).Text) < MAX_32BIT_SIGNED_N Then CalibRegTextBox(Cntr).Text = MAX_32BIT_SIGNED_N
                         ' Negative values are stored in two's complement: -1 becomes 0xFFFFFFFF
                         ' here and 0xFFFF in the 16-bit case below.
-                        MCP39F511_Array(Cntr + 24).RegValue = "0x" + CInt(CalibRegTextBox(Cntr).Text).ToString("X8")
-                        dgv_AllRegisters.Item(3, Cntr + 24).Value = "0x" + CInt(CalibRegTextBox(Cntr).Text).ToString("X8")
+                        MCP39F511_Array(Cntr + CALIBRATE_REGISTERS_OFFSET).RegValue = "0x" + CInt(CalibRegTextBox(Cntr).Text).ToString("X8")
+                        dgv_AllRegisters.Item(3, Cntr + CALIBRATE_REGISTERS_OFFSET).Value = "0x" + CInt(CalibRegTextBox(Cntr).Text).ToString("X8")
                     Case 7 To 8
-                        If CDbl(CalibRegTextBox(Cntr).Text) > 32767 Then CalibRegTextBox(Cntr).Text = 32767
-                        If CDbl(CalibRegTextBox(Cntr).Text) < -32768 Then CalibRegTextBox(Cntr).Text = -32768
-                        MCP39F511_Array(Cntr + 24).RegValue = "0x" + CShort(CalibRegTextBox(Cntr).Text).ToString("X4")
-                        dgv_AllRegisters.Item(3, Cntr + 24).Value = "0x" + CShort(CalibRegTextBox(Cntr).Text).ToString("X4")
+                        If CDbl(CalibRegTextBox(Cntr).Text) > MAX_16BIT_SIGNED_P Then CalibRegTextBox(Cntr).Text = MAX_16BIT_SIGNED_P
+                        If CDbl(CalibRegTextBox(Cntr).Text) < MAX_16BIT_SIGNED_N Then CalibRegTextBox(Cntr).Text = MAX_16BIT_SIGNED_N
+                        MCP39F511_Array(Cntr + CALIBRATE_REGISTERS_OFFSET).RegValue = "0x" + CShort(CalibRegTextBox(Cntr).Text).ToString("X4")
+                        dgv_AllRegisters.Item(3, Cntr + CALIBRATE_REGISTERS_OFFSET).Value = "0x" + CShort(CalibRegTextBox(Cntr).Text).ToString("X4")
                 End Select
 
                 Project_Modified = True
@@ -81,11 +81,11 @@ Partial Public Class frm_EnergyMeter
 
                         Select Case Cntr_1
                             Case 4 To 6
-                                If CDbl(CalibRegTextBox(Cntr_1).Text) < -2147483648 Then CalibRegTextBox(Cntr_1).Text = -2147483648
+                                If CDbl(CalibRegTextBox(Cntr_1).Text) < MAX_32BIT_SIGNED_N Then CalibRegTextBox(Cntr_1).Text = MAX_32BIT_SIGNED_N
                                 Project_Modified = True
                                 Return
                             Case 7 To 8
-                                If CDbl(CalibRegTextBox(Cntr_1).Text) < -32768 Then CalibRegTextBox(Cntr_1).Text = -32768
+                                If CDbl(CalibRegTextBox(Cntr_1).Text) < MAX_16BIT_SIGNED_N Then CalibRegTextBox(Cntr_1).Text = MAX_16BIT_SIGNED_N
                                 Project_Modified = True
                                 Return
                                 '-------------------------------------------------------------------
@@ -116,21 +116,21 @@ Partial Public Class frm_EnergyMeter
                                 Return
                             End If
                             If CalibRegTextBox(Cntr_1).Text = "" Then Return
-                            If CDbl(CalibRegTextBox(Cntr_1).Text) > 65535 Then CalibRegTextBox(Cntr_1).Text = 65535
+                            If CDbl(CalibRegTextBox(Cntr_1).Text) > MAX_16BIT_UNSIGNED Then CalibRegTextBox(Cntr_1).Text = MAX_16BIT_UNSIGNED
                             '-----------------------------------------------------------------------------------------
                         Case 4 To 6
                             If CalibRegTextBox(Cntr_1).Text.Length > 0 And CalibRegTextBox(Cntr_1).Text = "-" Then
                                 Return
                             End If
                             If CalibRegTextBox(Cntr_1).Text = "" Then Return
-                            If CDbl(CalibRegTextBox(Cntr_1).Text) > 2147483647 Then CalibRegTextBox(Cntr_1).Text = 2147483647
+                            If CDbl(CalibRegTextBox(Cntr_1).Text) > MAX_32BIT_SIGNED_P Then CalibRegTextBox(Cntr_1).Text = MAX_32BIT_SIGNED_P
                             '-----------------------------------------------------------------------------------------
                         Case 7 To 8
                             If CalibRegTextBox(Cntr_1).Text.Length > 0 And CalibRegTextBox(Cntr_1).Text = "-" Then
                                 Return
                             End If
                             If CalibRegTextBox(Cntr_1).Text = "" Then Return
-                            If CDbl(CalibRegTextBox(Cntr_1).Text) > 32767 Then CalibRegTextBox(Cntr_1).Text = 32767
+                            If CDbl(CalibRegTextBox(Cntr_1).Text) > MAX_16BIT_SIGNED_P Then CalibRegTextBox(Cntr_1).Text = MAX_16BIT_SIGNED_P
                             '-----------------------------------------------------------------------------------------
                     End Select
 
@@ -196,34 +196,34 @@ Partial Public Class frm_EnergyMeter
                     ' These widths match the value ranges enforced on focus loss.
                     Select Case Cntr
                         Case 0
-                            Class_COM.Address = &H60
+                            Class_COM.Address = GAIN_CURRENT_RMS_ADD
                             Class_COM.WriteByte = 2
                         Case 1
-                            Class_COM.Address = &H62
+                            Class_COM.Address = GAIN_VOLTAGE_RMS_ADD
                             Class_COM.WriteByte = 2
                         Case 2
-                            Class_COM.Address = &H64
+                            Class_COM.Address = GAIN_ACTIVE_POWER_ADD
                             Class_COM.WriteByte = 2
                         Case 3
-                            Class_COM.Address = &H66
+                            Class_COM.Address = GAIN_REACTIVE_POWER_ADD
                             Class_COM.WriteByte = 2
                         Case 4
-                            Class_COM.Address = &H68
+                            Class_COM.Address = OFFSET_CURRENT_RMS_ADD
                             Class_COM.WriteByte = 4
                         Case 5
-                            Class_COM.Address = &H6C
+                            Class_COM.Address = OFFSET_ACTIVE_POWER_ADD
                             Class_COM.WriteByte = 4
                         Case 6
-                            Class_COM.Address = &H70
+                            Class_COM.Address = OFFSET_REACTIVE_POWER_ADD
                             Class_COM.WriteByte = 4
                         Case 7
-                            Class_COM.Address = &H74
+                            Class_COM.Address = DC_OFFSET_CURRENT_ADD
                             Class_COM.WriteByte = 2
                         Case 8
-                            Class_COM.Address = &H76
+                            Class_COM.Address = PHASE_COMPENSATION_ADD
                             Class_COM.WriteByte = 2
                         Case 9
-                            Class_COM.Address = &H78
+                            Class_COM.Address = APPARENT_POWER_DIVISOR_ADD
                             Class_COM.WriteByte = 2
                     End Select
                     ' Each checked register gets its own write followed by its own save to flash.
@@ -257,13 +257,13 @@ Partial Public Class frm_EnergyMeter
             ' UpdateDesignConfigurationRegisters reads Class_COM.MCP39F511_Array at indices equal
             ' to these addresses (0x7A = 122 through 149, 0x9E = 158, 0xE0 = 224). Any change to
             ' an address or length here must be matched by those indices.
-            Class_COM.Address = &H7A
+            Class_COM.Address = SYSTEM_CONFIGURATION_ADD
             Class_COM.ReadByte = 28
             Class_COM.Send_Cmd_ReadData_Request()
-            Class_COM.Address = &H9E
+            Class_COM.Address = ACCUMULATOR_INTERVAL_PARAMETER_ADD
             Class_COM.ReadByte = 2
             Class_COM.Send_Cmd_ReadData_Request()
-            Class_COM.Address = &HE0
+            Class_COM.Address = NO_LOAD_THRESHOLD_ADD
             Class_COM.ReadByte = 2
             Class_COM.Send_Cmd_ReadData_Request()
             ' The parse runs right after the last request and uses whatever

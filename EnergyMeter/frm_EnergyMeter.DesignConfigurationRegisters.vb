@@ -33,13 +33,13 @@ Partial Public Class frm_EnergyMeter
                         Case 0, 1, 2
                             ' Assigning the number to Text stores its decimal form, so an entry of
                             ' 300 becomes "255".
-                            If CDbl(DesignConfRegTextBox(I).Text) > &HFF Then DesignConfRegTextBox(I).Text = &HFF
+                            If CDbl(DesignConfRegTextBox(I).Text) > MAX_8BIT_UNSIGNED Then DesignConfRegTextBox(I).Text = MAX_8BIT_UNSIGNED
                         Case 3, 5, 6
                             ' CDbl lets values above the UInteger range be compared without an
                             ' overflow during conversion.
                             If CDbl(DesignConfRegTextBox(I).Text) > &HFFFFFFFFL Then DesignConfRegTextBox(I).Text = &HFFFFFFFFL
                         Case 4, 7, 8, 9
-                            If CDbl(DesignConfRegTextBox(I).Text) > &HFFFF Then DesignConfRegTextBox(I).Text = &HFFFF
+                            If CDbl(DesignConfRegTextBox(I).Text) > MAX_16BIT_UNSIGNED Then DesignConfRegTextBox(I).Text = MAX_16BIT_UNSIGNED
                     End Select
                     Project_Modified = True
                 End If
@@ -65,7 +65,7 @@ Partial Public Class frm_EnergyMeter
 
                 Select Case I - 1
                     Case 0, 1, 2
-                        If CDbl(DesignConfRegTextBox(I).Text) > &HFF Then DesignConfRegTextBox(I).Text = &HFF
+                        If CDbl(DesignConfRegTextBox(I).Text) > MAX_8BIT_UNSIGNED Then DesignConfRegTextBox(I).Text = MAX_8BIT_UNSIGNED
                         If CDbl(DesignConfRegTextBox(I).Text) >= 0 Then
                             Select Case I - 1
                                 Case 0
@@ -77,43 +77,43 @@ Partial Public Class frm_EnergyMeter
                                     ' whichever box changed. Example: 1, 2, 3 give 0x010203,
                                     ' stored in box 0 as 66051 and in row 36 as "0x00010203".
                                     DesignConfRegTextBox(0).Text = (CUInt(DesignConfRegTextBox(I).Text) << 16) + (CUInt(DesignConfRegTextBox(I + 1).Text) << 8) + CUInt(DesignConfRegTextBox(I + 2).Text)
-                                    MCP39F511_Array(36).RegValue = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
-                                    dgv_AllRegisters.Item(3, 36).Value = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
+                                    MCP39F511_Array(RANGE_OFFSET).RegValue = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
+                                    dgv_AllRegisters.Item(3, RANGE_OFFSET).Value = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
                                 Case 1
                                     If InStr(1, DesignConfRegTextBox(I - 1).Text, "-") > 0 Then DesignConfRegTextBox(I - 1).Text = 0
                                     If InStr(1, DesignConfRegTextBox(I + 1).Text, "-") > 0 Then DesignConfRegTextBox(I + 1).Text = 0
                                     DesignConfRegTextBox(0).Text = (CUInt(DesignConfRegTextBox(I - 1).Text) << 16) + (CUInt(DesignConfRegTextBox(I).Text) << 8) + CUInt(DesignConfRegTextBox(I + 1).Text)
-                                    MCP39F511_Array(36).RegValue = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
-                                    dgv_AllRegisters.Item(3, 36).Value = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
+                                    MCP39F511_Array(RANGE_OFFSET).RegValue = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
+                                    dgv_AllRegisters.Item(3, RANGE_OFFSET).Value = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
                                 Case 2
                                     If InStr(1, DesignConfRegTextBox(I - 2).Text, "-") > 0 Then DesignConfRegTextBox(I - 2).Text = 0
                                     If InStr(1, DesignConfRegTextBox(I - 1).Text, "-") > 0 Then DesignConfRegTextBox(I - 1).Text = 0
                                     DesignConfRegTextBox(0).Text = (CUInt(DesignConfRegTextBox(I - 2).Text) << 16) + (CUInt(DesignConfRegTextBox(I - 1).Text) << 8) + CUInt(DesignConfRegTextBox(I).Text)
-                                    MCP39F511_Array(36).RegValue = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
-                                    dgv_AllRegisters.Item(3, 36).Value = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
+                                    MCP39F511_Array(RANGE_OFFSET).RegValue = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
+                                    dgv_AllRegisters.Item(3, RANGE_OFFSET).Value = "0x" + CUInt(DesignConfRegTextBox(0).Text).ToString("X8")
                             End Select
                         End If
 
                     Case 3, 5, 6
                         If CDbl(DesignConfRegTextBox(I).Text) > &HFFFFFFFFL Then DesignConfRegTextBox(I).Text = &HFFFFFFFFL
                         ' Boxes 4, 6 and 7 map to rows 37, 39 and 40.
-                        MCP39F511_Array(I + 36 - 3).RegValue = "0x" + CUInt(DesignConfRegTextBox(I).Text).ToString("X8")
-                        dgv_AllRegisters.Item(3, I + 36 - 3).Value = "0x" + CUInt(DesignConfRegTextBox(I).Text).ToString("X8")
+                        MCP39F511_Array(I + RANGE_OFFSET - 3).RegValue = "0x" + CUInt(DesignConfRegTextBox(I).Text).ToString("X8")
+                        dgv_AllRegisters.Item(3, I + RANGE_OFFSET - 3).Value = "0x" + CUInt(DesignConfRegTextBox(I).Text).ToString("X8")
                     Case 4, 7
-                        If CDbl(DesignConfRegTextBox(I).Text) > &HFFFF Then DesignConfRegTextBox(I).Text = &HFFFF
+                        If CDbl(DesignConfRegTextBox(I).Text) > MAX_16BIT_UNSIGNED Then DesignConfRegTextBox(I).Text = MAX_16BIT_UNSIGNED
                         ' Boxes 5 and 8 map to rows 38 and 41, shown as four hex digits.
-                        MCP39F511_Array(I + 36 - 3).RegValue = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
-                        dgv_AllRegisters.Item(3, I + 36 - 3).Value = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
+                        MCP39F511_Array(I + RANGE_OFFSET - 3).RegValue = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
+                        dgv_AllRegisters.Item(3, I + RANGE_OFFSET - 3).Value = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
                     Case 8
-                        If CDbl(DesignConfRegTextBox(I).Text) > &HFFFF Then DesignConfRegTextBox(I).Text = &HFFFF
+                        If CDbl(DesignConfRegTextBox(I).Text) > MAX_16BIT_UNSIGNED Then DesignConfRegTextBox(I).Text = MAX_16BIT_UNSIGNED
                         ' Box 9 maps to row 44, so rows 42 and 43 are not set from these boxes.
-                        MCP39F511_Array(I + 36 - 1).RegValue = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
-                        dgv_AllRegisters.Item(3, I + 36 - 1).Value = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
+                        MCP39F511_Array(I + RANGE_OFFSET - 1).RegValue = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
+                        dgv_AllRegisters.Item(3, I + RANGE_OFFSET - 1).Value = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
                     Case 9
-                        If CDbl(DesignConfRegTextBox(I).Text) > &HFFFF Then DesignConfRegTextBox(I).Text = &HFFFF
+                        If CDbl(DesignConfRegTextBox(I).Text) > MAX_16BIT_UNSIGNED Then DesignConfRegTextBox(I).Text = MAX_16BIT_UNSIGNED
                         ' Box 10 maps to row 75, outside the block used by the other boxes.
-                        MCP39F511_Array(75).RegValue = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
-                        dgv_AllRegisters.Item(3, 75).Value = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
+                        MCP39F511_Array(NO_LOAD_THRESHOLD_OFFSET).RegValue = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
+                        dgv_AllRegisters.Item(3, NO_LOAD_THRESHOLD_OFFSET).Value = "0x" + CUShort(DesignConfRegTextBox(I).Text).ToString("X4")
                 End Select
 
                 Project_Modified = True
@@ -173,28 +173,28 @@ Partial Public Class frm_EnergyMeter
                     ' table must follow the DesignConfRegCheckBox array order.
                     Select Case I
                         Case 0
-                            Class_COM.Address = &H82
+                            Class_COM.Address = RANGE_ADD
                             Class_COM.WriteByte = 4
                         Case 1
-                            Class_COM.Address = &H86
+                            Class_COM.Address = CALIBRATION_CURRENT_ADD
                             Class_COM.WriteByte = 4
                         Case 2
-                            Class_COM.Address = &H8A
+                            Class_COM.Address = CALIBRATION_VOLTAGE_ADD
                             Class_COM.WriteByte = 2
                         Case 3
-                            Class_COM.Address = &H8C
+                            Class_COM.Address = CALIBRATION_ACTIVE_POWER_ADD
                             Class_COM.WriteByte = 4
                         Case 4
-                            Class_COM.Address = &H90
+                            Class_COM.Address = CALIBRATION_REACTIVE_POWER_ADD
                             Class_COM.WriteByte = 4
                         Case 5
-                            Class_COM.Address = &H94
+                            Class_COM.Address = LINE_FREQUENCY_REFERENCE_ADD
                             Class_COM.WriteByte = 2
                         Case 6
-                            Class_COM.Address = &H9E
+                            Class_COM.Address = ACCUMULATOR_INTERVAL_PARAMETER_ADD
                             Class_COM.WriteByte = 2
                         Case 7
-                            Class_COM.Address = &HE0
+                            Class_COM.Address = NO_LOAD_THRESHOLD_ADD
                             Class_COM.WriteByte = 2
                     End Select
 
@@ -208,12 +208,12 @@ Partial Public Class frm_EnergyMeter
 
             ' Addresses 0x7A and 0x7E are written and saved on every click, whatever boxes are
             ' checked.
-            Class_COM.Address = &H7A
+            Class_COM.Address = SYSTEM_CONFIGURATION_ADD
             Class_COM.WriteByte = 4
             Class_COM.Send_Cmd_WriteData_Request()
             Class_COM.Send_Cmd_SaveToFlash_Request()
 
-            Class_COM.Address = &H7E
+            Class_COM.Address = EVENT_CONFIGURATION_ADD
             Class_COM.WriteByte = 4
             Class_COM.Send_Cmd_WriteData_Request()
             Class_COM.Send_Cmd_SaveToFlash_Request()
@@ -361,7 +361,7 @@ Partial Public Class frm_EnergyMeter
         If InStr(1, txt_VrefCal.Text, "-") > 0 Then txt_VrefCal.Text = Replace(txt_VrefCal.Text, "-", "")
         ' CDbl cannot parse an empty box, so the register keeps its previous value.
         If txt_VrefCal.Text = "" Then Exit Sub
-        If CDbl(txt_VrefCal.Text) > &HFF Then txt_VrefCal.Text = &HFF
+        If CDbl(txt_VrefCal.Text) > MAX_8BIT_UNSIGNED Then txt_VrefCal.Text = MAX_8BIT_UNSIGNED
 
         ' The field is cleared first so a smaller value does not keep old bits.
         TempSystemConfigurationRegister = TempSystemConfigurationRegister And Not (&HFF << 16)
@@ -383,7 +383,7 @@ Partial Public Class frm_EnergyMeter
         ' Enter only clamps to 255. The register is updated when the box loses focus.
         If Asc(e.KeyChar) = 13 Then
             If txt_VrefCal.Text = "" Then Exit Sub
-            If CDbl(txt_VrefCal.Text) > &HFF Then txt_VrefCal.Text = &HFF
+            If CDbl(txt_VrefCal.Text) > MAX_8BIT_UNSIGNED Then txt_VrefCal.Text = MAX_8BIT_UNSIGNED
             Project_Modified = True
         End If
     End Sub
@@ -417,18 +417,18 @@ Partial Public Class frm_EnergyMeter
             ' The table and selectors are reset even when no device is found. Only the device
             ' exchange depends on the link.
             If Class_COM.DeviceFounded And Not ReadOutputRegistersInProgress Then
-                Class_COM.Address = &HD4
+                Class_COM.Address = MINMAX_POINTER_1_ADD
                 Class_COM.WriteByte = 4
                 Class_COM.Send_Cmd_WriteData_Request()
                 Class_COM.Send_Cmd_SaveToFlash_Request()
 
                 ' 0xD4 is read after the write and save, then 24 bytes from 0x3E, and only then
                 ' does UpdateMinMaxRegisters run.
-                Class_COM.Address = &HD4
+                Class_COM.Address = MINMAX_POINTER_1_ADD
                 Class_COM.ReadByte = 4
                 Class_COM.Send_Cmd_ReadData_Request()
 
-                Class_COM.Address = &H3E
+                Class_COM.Address = MINIMUM_RECORD_1_ADD
                 Class_COM.ReadByte = 24
                 Class_COM.Send_Cmd_ReadData_Request()
 

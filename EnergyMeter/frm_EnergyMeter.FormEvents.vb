@@ -31,20 +31,20 @@ Partial Public Class frm_EnergyMeter
 
 
         ' A VB bound of 60 gives 61 elements, indexes 0 to 60, for both buffers.
-        RescaledData_Array = New MCP39F511_RescaledData_Structure(60) {}
-        RawData_Array = New MCP39F511_RawData_Structure(60) {}
+        RescaledData_Array = New MCP39F511_RescaledData_Structure(MAX_RAW_DATA_ARRAY) {}
+        RawData_Array = New MCP39F511_RawData_Structure(MAX_RAW_DATA_ARRAY) {}
         ' Filling of the raw data buffer starts at its first slot.
         IndexRawDataArray = 0
 
         ' Digits shown after the decimal point for each quantity, e.g. voltage with 2 gives
         ' 230.45.
-        VoltageDecimals = 2
-        CurrentDecimals = 3
-        FrequencyDecimals = 3
-        PowerFactorDecimals = 3
-        ApparentPowerDecimals = 2
-        ActivePowerDecimals = 2
-        ReactivePowerDecimals = 2
+        VoltageDecimals = DEFAULT_VOLTAGE_DECIMAL
+        CurrentDecimals = DEFAULT_CURRENT_DECIMAL
+        FrequencyDecimals = DEFAULT_FREQUENCY_DECIMAL
+        PowerFactorDecimals = DEFAULT_POWER_FACTOR_DECIMAL
+        ApparentPowerDecimals = DEFAULT_POWER_DECIMAL
+        ActivePowerDecimals = DEFAULT_POWER_DECIMAL
+        ReactivePowerDecimals = DEFAULT_POWER_DECIMAL
 
         '' Change The Gain of the Amplifers for more sensitivity default
 
@@ -73,19 +73,19 @@ Partial Public Class frm_EnergyMeter
         chrt_Voltage.ChartAreas(0).AxisX.Minimum = 0
         ' Setting Minimum and Maximum fixes these axes instead of letting them scale
         ' automatically.
-        chrt_Voltage.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Voltage.ChartAreas(0).AxisY.Minimum = -10
-        chrt_Voltage.ChartAreas(0).AxisY.Maximum = 230
+        chrt_Voltage.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Voltage.ChartAreas(0).AxisY.Minimum = MIN_Y_VALUE_VOLTAGE
+        chrt_Voltage.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_VOLTAGE
 
         chrt_Current.ChartAreas(0).AxisX.Minimum = 0
-        chrt_Current.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Current.ChartAreas(0).AxisY.Minimum = -1
-        chrt_Current.ChartAreas(0).AxisY.Maximum = 1
+        chrt_Current.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Current.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_CURRENT
+        chrt_Current.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_CURRENT
 
         chrt_Power.ChartAreas(0).AxisX.Minimum = 0
-        chrt_Power.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Power.ChartAreas(0).AxisY.Minimum = -100
-        chrt_Power.ChartAreas(0).AxisY.Maximum = +100
+        chrt_Power.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Power.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_POWER
+        chrt_Power.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_POWER
 
         ' Only the energy Y axis is fixed; its X axis keeps automatic scaling.
         chrt_Energy.ChartAreas(0).AxisY.Minimum = 0

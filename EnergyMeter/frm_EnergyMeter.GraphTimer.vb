@@ -94,7 +94,7 @@ Partial Public Class frm_EnergyMeter
         '|     -->  | 47       |   2        |     x       |  x   |  x |   x  | (LSB)| (MSB) |
         '|--------------------------------------------------------------------------------------
 
-        MCP39Fxxx_Driver.Class_COM.Address = 2
+        MCP39Fxxx_Driver.Class_COM.Address = SYSTEM_STATUS_ADD
         ' Reads 28 bytes starting at register address 2. The bytes land in MCP39F511_Array at
         ' indexes equal to their addresses, so the reads below use indexes 2 to 29.
         MCP39Fxxx_Driver.Class_COM.ReadByte = 28
@@ -144,7 +144,7 @@ Partial Public Class frm_EnergyMeter
         End If
         chrt_Voltage.Series(0).Points.AddXY(Chart_x_Value, Temp2 / (10 ^ VoltageDecimals))                             ' Add the new y data to the series.      
         ' Keeps a sliding window of the last 25 points.
-        If chrt_Voltage.Series(0).Points.Count > 25 Then
+        If chrt_Voltage.Series(0).Points.Count > MAX_X_VALUE Then
             chrt_Voltage.Series(0).Points.RemoveAt(0)                                                                  ' Remove the data value at the first index.
         End If
 
@@ -246,7 +246,7 @@ Partial Public Class frm_EnergyMeter
         ' after all of them have received this tick's point.
         chrt_Current.Series(0).Points.AddXY(Chart_x_Value, Temp4 / (10 ^ CurrentDecimals))      ' Add the new y data to the series.      
 
-        If chrt_Current.Series(0).Points.Count > 25 Then 'Remove the data value at the first index.
+        If chrt_Current.Series(0).Points.Count > MAX_X_VALUE Then 'Remove the data value at the first index.
             chrt_Current.Series(0).Points.RemoveAt(0)
         End If
 
@@ -413,11 +413,11 @@ Partial Public Class frm_EnergyMeter
         End Select
         lbl_ApparentPower.Text = lbl_ApparentPower.Text.Replace(",", ".")                       ' Affichage sur la led 7 segments
 
-        If chrt_Power.Series(0).Points.Count > 25 Then
+        If chrt_Power.Series(0).Points.Count > MAX_X_VALUE Then
             chrt_Power.Series(0).Points.RemoveAt(0)                      ' Remove the data value at the first index.
         End If
-        If chrt_Power.Series(1).Points.Count > 25 Then chrt_Power.Series(1).Points.RemoveAt(0)
-        If chrt_Power.Series(2).Points.Count > 25 Then chrt_Power.Series(2).Points.RemoveAt(0)
+        If chrt_Power.Series(1).Points.Count > MAX_X_VALUE Then chrt_Power.Series(1).Points.RemoveAt(0)
+        If chrt_Power.Series(2).Points.Count > MAX_X_VALUE Then chrt_Power.Series(2).Points.RemoveAt(0)
 
         ' After 25 samples, the X axis scrolls to show the last 25 positions. For example, with
         ' Chart_x_Value = 30 it spans 6 to 31.
@@ -429,7 +429,7 @@ Partial Public Class frm_EnergyMeter
 
         'Read Register ImpActiveEnergy                                                                  
 
-        MCP39Fxxx_Driver.Class_COM.Address = 30
+        MCP39Fxxx_Driver.Class_COM.Address = IMPORT_ACTIVE_ENERGY_COUNT_ADD
         MCP39Fxxx_Driver.Class_COM.ReadByte = 32
         MCP39Fxxx_Driver.Class_COM.Send_Cmd_ReadData_Request()
 

@@ -227,19 +227,19 @@ Partial Class frm_EnergyMeter
             ' Axes go back to their start ranges, since the charts may have been rescaled while
             ' data was shown.
             chrt_Voltage.ChartAreas(0).AxisX.Minimum = 0
-            chrt_Voltage.ChartAreas(0).AxisX.Maximum = 25
+            chrt_Voltage.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
 
-            chrt_Voltage.ChartAreas(0).AxisY.Minimum = -10
-            chrt_Voltage.ChartAreas(0).AxisY.Maximum = 230
+            chrt_Voltage.ChartAreas(0).AxisY.Minimum = MIN_Y_VALUE_VOLTAGE
+            chrt_Voltage.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_VOLTAGE
 
             ' Current Chart reset data
             chrt_Current.Series(0).Points.Clear()
 
             chrt_Current.ChartAreas(0).AxisX.Minimum = 0
-            chrt_Current.ChartAreas(0).AxisX.Maximum = 25
+            chrt_Current.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
 
-            chrt_Current.ChartAreas(0).AxisY.Minimum = -1
-            chrt_Current.ChartAreas(0).AxisY.Maximum = 1
+            chrt_Current.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_CURRENT
+            chrt_Current.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_CURRENT
 
             ' PowerChart
             chrt_Power.Series(0).Points.Clear()
@@ -247,10 +247,10 @@ Partial Class frm_EnergyMeter
             chrt_Power.Series(2).Points.Clear()
 
             chrt_Power.ChartAreas(0).AxisX.Minimum = 0
-            chrt_Power.ChartAreas(0).AxisX.Maximum = 25
+            chrt_Power.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
 
-            chrt_Power.ChartAreas(0).AxisY.Minimum = -100
-            chrt_Power.ChartAreas(0).AxisY.Maximum = 100
+            chrt_Power.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_POWER
+            chrt_Power.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_POWER
 
 
             ' EnergyChart

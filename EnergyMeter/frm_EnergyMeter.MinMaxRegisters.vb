@@ -13,14 +13,14 @@ Partial Public Class frm_EnergyMeter
         If (DeviceFounded = True) And (ReadOutputRegistersInProgress = False) Then
 
             ' Select register
-            Address = &HD4
+            Address = MINMAX_POINTER_1_ADD
             ' Four bytes from 0xD4 cover both 2-byte selector registers, the ones written back at
             ' 0xD4 and 0xD6.
             ReadByte = 4
             Send_Cmd_ReadData_Request()
 
             ' Select output registers
-            Address = &H3E
+            Address = MINIMUM_RECORD_1_ADD
             ' The 24 bytes from 0x3E take in the tracked values of both channels at 62-69 and
             ' 78-85.
             ReadByte = 24
@@ -154,10 +154,10 @@ Partial Public Class frm_EnergyMeter
                 If (MinMaxConfRegCheckBox(Count1).Checked = True) Then
                     Select Case Count1
                         Case 0
-                            Address = &HD4
+                            Address = MINMAX_POINTER_1_ADD
                             WriteByte = 2
                         Case 1
-                            Address = &HD6
+                            Address = MINMAX_POINTER_2_ADD
                             WriteByte = 2
                     End Select
                     Send_Cmd_WriteData_Request()
@@ -334,7 +334,7 @@ Partial Public Class frm_EnergyMeter
                 Class_COM.MCP39F511_Array(95) = 165
 
                 ' ------------  Write  ------------
-                Address = 94
+                Address = CALIBRATION_REGISTER_DELIMITER_ADD
                 WriteByte = 2
                 Send_Cmd_WriteData_Request()
                 Send_Cmd_SaveToFlash_Request()

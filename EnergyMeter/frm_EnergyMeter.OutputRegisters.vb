@@ -113,7 +113,7 @@ Partial Public Class frm_EnergyMeter
             tmr_ReadOutputRegister.Interval = 1000
         End If
 
-        MCP39Fxxx_Driver.Class_COM.Address = 2
+        MCP39Fxxx_Driver.Class_COM.Address = SYSTEM_STATUS_ADD
         MCP39Fxxx_Driver.Class_COM.ReadByte = 28
         MCP39Fxxx_Driver.Class_COM.Send_Cmd_ReadData_Request()
         ' Bytes are taken from MCP39F511_Array at the indices of the register addresses requested
@@ -213,7 +213,7 @@ Partial Public Class frm_EnergyMeter
 
         ' A second request of 32 bytes from address 30 fills indices 30 to 61, which are four
         ' 8-byte energy counters.
-        MCP39Fxxx_Driver.Class_COM.Address = 30
+        MCP39Fxxx_Driver.Class_COM.Address = IMPORT_ACTIVE_ENERGY_COUNT_ADD
         MCP39Fxxx_Driver.Class_COM.ReadByte = 32
         MCP39Fxxx_Driver.Class_COM.Send_Cmd_ReadData_Request()
 
@@ -265,11 +265,11 @@ Partial Public Class frm_EnergyMeter
         OutputRegTextBox(10).Text = RegBuffer64
         dgv_AllRegisters.Item(3, 14).Value = "0x" & RegBuffer64.ToString("X16")
 
-        MCP39Fxxx_Driver.Class_COM.Address = 212
+        MCP39Fxxx_Driver.Class_COM.Address = MINMAX_POINTER_1_ADD
         MCP39Fxxx_Driver.Class_COM.ReadByte = 4
         MCP39Fxxx_Driver.Class_COM.Send_Cmd_ReadData_Request()
 
-        MCP39Fxxx_Driver.Class_COM.Address = 62
+        MCP39Fxxx_Driver.Class_COM.Address = MINIMUM_RECORD_1_ADD
         MCP39Fxxx_Driver.Class_COM.ReadByte = 24
         MCP39Fxxx_Driver.Class_COM.Send_Cmd_ReadData_Request()
 
@@ -284,7 +284,7 @@ Partial Public Class frm_EnergyMeter
         ' buffer in Class_COM. The same error message appears whether the device is missing or
         ' polling is active.
         If MCP39Fxxx_Driver.Class_COM.DeviceFounded And Variables.ReadOutputRegistersInProgress = False Then
-            MCP39Fxxx_Driver.Class_COM.Address = 220
+            MCP39Fxxx_Driver.Class_COM.Address = ENERGY_CONTROL_ADD
             ' The register is written as a 16-bit little-endian value from the buffer at its own
             ' address: 1 starts accumulation and 0 stops it. WriteByte = 2 covers both bytes.
             MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39Fxxx_Driver.Class_COM.Address) = 1
@@ -301,7 +301,7 @@ Partial Public Class frm_EnergyMeter
 
     Private Sub cmd_StopAndResetEnergyAccumulation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_StopAndResetEnergyAccumulation.Click
         If MCP39Fxxx_Driver.Class_COM.DeviceFounded And Variables.ReadOutputRegistersInProgress = False Then
-            MCP39Fxxx_Driver.Class_COM.Address = 220
+            MCP39Fxxx_Driver.Class_COM.Address = ENERGY_CONTROL_ADD
             MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39Fxxx_Driver.Class_COM.Address) = 0
             MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39Fxxx_Driver.Class_COM.Address + 1) = 0
             MCP39Fxxx_Driver.Class_COM.WriteByte = 2
@@ -316,7 +316,7 @@ Partial Public Class frm_EnergyMeter
         If MCP39Fxxx_Driver.Class_COM.DeviceFounded And Variables.ReadOutputRegistersInProgress = False Then
             ' Reading 28 bytes from address 94 fills buffer indices 94 to 121, which the decoding
             ' below reads from.
-            MCP39Fxxx_Driver.Class_COM.Address = 94
+            MCP39Fxxx_Driver.Class_COM.Address = CALIBRATION_REGISTER_DELIMITER_ADD
             MCP39Fxxx_Driver.Class_COM.ReadByte = 28
             MCP39Fxxx_Driver.Class_COM.Send_Cmd_ReadData_Request()
             UpdateCalibrationRegisters()

@@ -38,17 +38,17 @@ Public Class frm_ReadCsvData
         ' Initialize axes for voltage, current and power measurements
         chrt_Voltage.ChartAreas(0).AxisX.Minimum = 0
         ' Same default ranges as in ClearGraph; keep both in step.
-        chrt_Voltage.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Voltage.ChartAreas(0).AxisY.Minimum = -10
-        chrt_Voltage.ChartAreas(0).AxisY.Maximum = 230.0
+        chrt_Voltage.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Voltage.ChartAreas(0).AxisY.Minimum = MIN_Y_VALUE_VOLTAGE
+        chrt_Voltage.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_VOLTAGE
         chrt_Current.ChartAreas(0).AxisX.Minimum = 0
-        chrt_Current.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Current.ChartAreas(0).AxisY.Minimum = -1
-        chrt_Current.ChartAreas(0).AxisY.Maximum = 1
+        chrt_Current.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Current.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_CURRENT
+        chrt_Current.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_CURRENT
         chrt_Power.ChartAreas(0).AxisX.Minimum = 0
-        chrt_Power.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Power.ChartAreas(0).AxisY.Minimum = -100.0
-        chrt_Power.ChartAreas(0).AxisY.Maximum = 100.0
+        chrt_Power.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Power.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_POWER
+        chrt_Power.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_POWER
         ' Add a point into the serie
         chrt_Voltage.Series(0).Points.AddXY(0, 0)
         chrt_Current.Series(0).Points.AddXY(0, 0)
@@ -479,21 +479,21 @@ Public Class frm_ReadCsvData
         chrt_Voltage.Series(0).Points.Clear()
         ' Defaults must match those set in the Load handler.
         chrt_Voltage.ChartAreas(0).AxisX.Minimum = 0
-        chrt_Voltage.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Voltage.ChartAreas(0).AxisY.Minimum = -10
-        chrt_Voltage.ChartAreas(0).AxisY.Maximum = 230.0
+        chrt_Voltage.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Voltage.ChartAreas(0).AxisY.Minimum = MIN_Y_VALUE_VOLTAGE
+        chrt_Voltage.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_VOLTAGE
         chrt_Current.Series(0).Points.Clear()
         chrt_Current.ChartAreas(0).AxisX.Minimum = 0
-        chrt_Current.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Current.ChartAreas(0).AxisY.Minimum = -1
-        chrt_Current.ChartAreas(0).AxisY.Maximum = 1
+        chrt_Current.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Current.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_CURRENT
+        chrt_Current.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_CURRENT
         chrt_Power.Series(0).Points.Clear()
         chrt_Power.Series(1).Points.Clear()
         chrt_Power.Series(2).Points.Clear()
         chrt_Power.ChartAreas(0).AxisX.Minimum = 0
-        chrt_Power.ChartAreas(0).AxisX.Maximum = 25
-        chrt_Power.ChartAreas(0).AxisY.Minimum = -100.0
-        chrt_Power.ChartAreas(0).AxisY.Maximum = 100.0
+        chrt_Power.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_Power.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_POWER
+        chrt_Power.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_POWER
         '*****************************************************
         '*      Voltage Graph, Current Graph, Power Graph    *
         '*****************************************************

@@ -15,14 +15,14 @@ Public Class frm_ReadCvsData_2
         InitializeTooltips()
 
         chrt_Frequency.ChartAreas(0).AxisX.Minimum = 0.0
-        chrt_Frequency.ChartAreas(0).AxisX.Maximum = 25
+        chrt_Frequency.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
         chrt_Frequency.ChartAreas(0).AxisY.Minimum = -5.0
-        chrt_Frequency.ChartAreas(0).AxisY.Maximum = 70.0
+        chrt_Frequency.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_FREQUENCY
 
         chrt_PowerFactor.ChartAreas(0).AxisX.Minimum = 0.0
-        chrt_PowerFactor.ChartAreas(0).AxisX.Maximum = 25
-        chrt_PowerFactor.ChartAreas(0).AxisY.Minimum = -2.0
-        chrt_PowerFactor.ChartAreas(0).AxisY.Maximum = 2.0
+        chrt_PowerFactor.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_PowerFactor.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_POWER_FACTOR
+        chrt_PowerFactor.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_POWER_FACTOR
 
         chrt_Energy.ChartAreas(0).AxisY.Minimum = 0.0
         chrt_Energy.ChartAreas(0).AxisY.Maximum = 5.0
@@ -370,14 +370,14 @@ Public Class frm_ReadCvsData_2
     Private Function ClearGraph() As Boolean
         chrt_Frequency.Series(0).Points.Clear()
         chrt_Frequency.ChartAreas(0).AxisX.Minimum = 0.0
-        chrt_Frequency.ChartAreas(0).AxisX.Maximum = 25
+        chrt_Frequency.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
         chrt_Frequency.ChartAreas(0).AxisY.Minimum = -5.0
-        chrt_Frequency.ChartAreas(0).AxisY.Maximum = 70.0
+        chrt_Frequency.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_FREQUENCY
         chrt_PowerFactor.Series(0).Points.Clear()
         chrt_PowerFactor.ChartAreas(0).AxisX.Minimum = 0.0
-        chrt_PowerFactor.ChartAreas(0).AxisX.Maximum = 25
-        chrt_PowerFactor.ChartAreas(0).AxisY.Minimum = -2.0
-        chrt_PowerFactor.ChartAreas(0).AxisY.Maximum = 2.0
+        chrt_PowerFactor.ChartAreas(0).AxisX.Maximum = MAX_X_VALUE
+        chrt_PowerFactor.ChartAreas(0).AxisY.Minimum = -MAX_Y_VALUE_POWER_FACTOR
+        chrt_PowerFactor.ChartAreas(0).AxisY.Maximum = MAX_Y_VALUE_POWER_FACTOR
         '
         chrt_Energy.Series(0).Points.Clear()
         chrt_Energy.Series(1).Points.Clear()

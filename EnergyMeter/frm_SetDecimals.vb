@@ -136,7 +136,7 @@ Public Class frm_SetDecimals
                 ' CDbl cannot parse an empty box, so the setting keeps its previous value.
                 If DecimalsTextBox(Counter).Text = "" Then Exit For
                 ' Values above 3 are clamped, so a typed "7" becomes "3" before it is saved.
-                If CDbl(DecimalsTextBox(Counter).Text) > 3 Then DecimalsTextBox(Counter).Text = 3
+                If CDbl(DecimalsTextBox(Counter).Text) > MAX_DECIMALS Then DecimalsTextBox(Counter).Text = MAX_DECIMALS
 
                 SaveData(Counter)
             End If
@@ -166,7 +166,7 @@ Public Class frm_SetDecimals
                 If DecimalsTextBox(Counter).Name = CType(sender, TextBox).Name Then
 
                     If DecimalsTextBox(Counter).Text = "" Then Exit For
-                    If CDbl(DecimalsTextBox(Counter).Text) > 3 Then DecimalsTextBox(Counter).Text = 3
+                    If CDbl(DecimalsTextBox(Counter).Text) > MAX_DECIMALS Then DecimalsTextBox(Counter).Text = MAX_DECIMALS
                     SaveData(Counter)
                 End If
             Next

@@ -115,7 +115,7 @@ Public Class frm_SetThreshold
 
             ' The over-temperature limit sits in row 71, not next to rows 45 to 48 like the other
             ' four.
-            Str = .dgv_AllRegisters.Item(3, 71).Value
+            Str = .dgv_AllRegisters.Item(3, THREASHOLD_TEMP_OFFSET).Value
             Str = Str.Remove(0, 2) 'Remove 0x
             ThresholdRegTextBox(4).Text = Convert.ToUInt16(Str, 16)
 
@@ -160,12 +160,12 @@ Public Class frm_SetThreshold
                 Case 0, 1 'Word
                     ' The value is clamped to 65535 before CUShort. Text of 70000 becomes 65535,
                     ' written as "0x FFFF" with no space.
-                    If CDbl(ThresholdRegTextBox(Index).Text) > Math.Pow(2, 16) - 1 Then ThresholdRegTextBox(Index).Text = 65535
+                    If CDbl(ThresholdRegTextBox(Index).Text) > Math.Pow(2, 16) - 1 Then ThresholdRegTextBox(Index).Text = MAX_16BIT_UNSIGNED
                     ' Only a change to the hex string updates the register array and the grid and
                     ' marks the project modified. Re-saving an unchanged value does neither.
-                    If (Variables.MCP39F511_Array(Index + 45).RegValue <> "0x" + CType(CUShort(ThresholdRegTextBox(Index).Text), UShort).ToString("X4")) Then
-                        Variables.MCP39F511_Array(Index + 45).RegValue = "0x" + CType(CUShort(ThresholdRegTextBox(Index).Text), UShort).ToString("X4")
-                        .dgv_AllRegisters.Item(3, Index + 45).Value = "0x" + CType(CUShort(ThresholdRegTextBox(Index).Text), UShort).ToString("X4")
+                    If (Variables.MCP39F511_Array(Index + THREASHOLD_OFFSET).RegValue <> "0x" + CUShort(ThresholdRegTextBox(Index).Text).ToString("X4")) Then
+                        Variables.MCP39F511_Array(Index + THREASHOLD_OFFSET).RegValue = "0x" + CUShort(ThresholdRegTextBox(Index).Text).ToString("X4")
+                        .dgv_AllRegisters.Item(3, Index + THREASHOLD_OFFSET).Value = "0x" + CUShort(ThresholdRegTextBox(Index).Text).ToString("X4")
 
                         Variables.Project_Modified = True
                     End If
@@ -173,9 +173,9 @@ Public Class frm_SetThreshold
                 Case 2, 3 'DWord
                     ' The DWord limits are clamped to 4294967295 and kept as eight hex digits.
                     If CDbl(ThresholdRegTextBox(Index).Text) > Math.Pow(2, 32) - 1 Then ThresholdRegTextBox(Index).Text = 4294967295L
-                    If (Variables.MCP39F511_Array(Index + 45).RegValue <> "0x" + CType(CUInt(ThresholdRegTextBox(Index).Text), UInteger).ToString("X8")) Then
-                        Variables.MCP39F511_Array(Index + 45).RegValue = "0x" + CType(CUInt(ThresholdRegTextBox(Index).Text), UInteger).ToString("X8")
-                        .dgv_AllRegisters.Item(3, Index + 45).Value = "0x" + CType(CUInt(ThresholdRegTextBox(Index).Text), UInteger).ToString("X8")
+                    If (Variables.MCP39F511_Array(Index + THREASHOLD_OFFSET).RegValue <> "0x" + CUInt(ThresholdRegTextBox(Index).Text).ToString("X8")) Then
+                        Variables.MCP39F511_Array(Index + THREASHOLD_OFFSET).RegValue = "0x" + CUInt(ThresholdRegTextBox(Index).Text).ToString("X8")
+                        .dgv_AllRegisters.Item(3, Index + THREASHOLD_OFFSET).Value = "0x" + CUInt(ThresholdRegTextBox(Index).Text).ToString("X8")
 
                         Variables.Project_Modified = True
                     End If
@@ -183,10 +183,10 @@ Public Class frm_SetThreshold
                 Case 4 'Word
                     ' The over-temperature value is clamped to &H3FF. An entry of 2000 becomes
                     ' 1023, stored as "0x03FF". It uses row 71, because Index + 45 would give 49.
-                    If CDbl(ThresholdRegTextBox(Index).Text) > &H3FF Then ThresholdRegTextBox(Index).Text = &H3FF
-                    If (Variables.MCP39F511_Array(71).RegValue <> "0x" + CType(CUShort(ThresholdRegTextBox(Index).Text), UShort).ToString("X4")) Then
-                        Variables.MCP39F511_Array(71).RegValue = "0x" + CType(CUShort(ThresholdRegTextBox(Index).Text), UShort).ToString("X4")
-                        .dgv_AllRegisters.Item(3, 71).Value = "0x" + CType(CUShort(ThresholdRegTextBox(Index).Text), UShort).ToString("X4")
+                    If CDbl(ThresholdRegTextBox(Index).Text) > MAX_16BIT_OVERTEMP Then ThresholdRegTextBox(Index).Text = MAX_16BIT_OVERTEMP
+                    If (Variables.MCP39F511_Array(THREASHOLD_TEMP_OFFSET).RegValue <> "0x" + CUShort(ThresholdRegTextBox(Index).Text).ToString("X4")) Then
+                        Variables.MCP39F511_Array(THREASHOLD_TEMP_OFFSET).RegValue = "0x" + CUShort(ThresholdRegTextBox(Index).Text).ToString("X4")
+                        .dgv_AllRegisters.Item(3, THREASHOLD_TEMP_OFFSET).Value = "0x" + CUShort(ThresholdRegTextBox(Index).Text).ToString("X4")
 
                         Variables.Project_Modified = True
                     End If
@@ -267,8 +267,8 @@ Public Class frm_SetThreshold
             Value = MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.LineThresholdValue) + (CUInt(MCP39Fxxx_Driver.Class_COM.MCP39F511_Array(MCP39F511_Reg.LineThresholdValue + 1)) << 8)
             ThresholdRegTextBox(4).Text = Value
 
-            .dgv_AllRegisters.Item(3, 71).Value = "0x" + Value.ToString("X4")
-            Variables.MCP39F511_Array(71).RegValue = "0x" + Value.ToString("X4")
+            .dgv_AllRegisters.Item(3, THREASHOLD_TEMP_OFFSET).Value = "0x" + Value.ToString("X4")
+            Variables.MCP39F511_Array(THREASHOLD_TEMP_OFFSET).RegValue = "0x" + Value.ToString("X4")
 
         End With
 

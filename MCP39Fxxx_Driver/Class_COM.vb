@@ -414,9 +414,9 @@ Not_Founded_COM:
         Clear_Buffer_DataIn()   ' Clear RX_Buffer
         Clear_Buffer_DataOut()  ' Clear TX_Buffer
 
-        Protocol_DataOut(0) = &HA5      'Header(1)
+        Protocol_DataOut(0) = HEADER_BYTE      'Header(1)
         Protocol_DataOut(1) = &H4       'NumByte(2)
-        Protocol_DataOut(2) = &H53      'CommandCode(3)
+        Protocol_DataOut(2) = SAVE_REGISTER_TO_FLASH      'CommandCode(3)
         Protocol_DataOut(3) = Calc_Chk_Out(3)       'Checksum(4)
 
         Return True
@@ -442,12 +442,12 @@ Not_Founded_COM:
         Clear_Buffer_DataIn()   ' Clear RX_Buffer
         Clear_Buffer_DataOut()  ' Clear TX_Buffer
 
-        Protocol_DataOut(0) = &HA5          'Header(1)
+        Protocol_DataOut(0) = HEADER_BYTE          'Header(1)
         Protocol_DataOut(1) = &H8           'NumByte(2)
-        Protocol_DataOut(2) = &H41          'CommandCode(3)
+        Protocol_DataOut(2) = SET_ADDRESS_POINTER          'CommandCode(3)
         Protocol_DataOut(3) = &H0           'AddressH(4)
         Protocol_DataOut(4) = &H4           'AddressL(5)
-        Protocol_DataOut(5) = &H4E          'Category(6)=asking = 0x4E
+        Protocol_DataOut(5) = REGISTER_READ_N          'Category(6)=asking = 0x4E
         Protocol_DataOut(6) = &H2           'Data=ask 2
         ' Checksum covers bytes 0 to 6: A5+08+41+00+04+4E+02 = 322, and 322 mod 256 gives 0x42.
         Protocol_DataOut(7) = Calc_Chk_Out(7)       'Checksum(7)
@@ -474,13 +474,13 @@ Not_Founded_COM:
         Clear_Buffer_DataIn()   ' Clear RX_Buffer
         Clear_Buffer_DataOut()  ' Clear TX_Buffer
 
-        Protocol_DataOut(0) = &HA5          'Header(1)
+        Protocol_DataOut(0) = HEADER_BYTE          'Header(1)
         Protocol_DataOut(1) = &H8           'NumByte(2)
-        Protocol_DataOut(2) = &H41          'CommandCode(3)
+        Protocol_DataOut(2) = SET_ADDRESS_POINTER          'CommandCode(3)
         ' Address goes out high byte first: &H0102 is sent as 0x01 then 0x02.
         Protocol_DataOut(3) = (Address And &HFF00) >> 8          'AddressH(4)
         Protocol_DataOut(4) = Address And &HFF           'AddressL(5)
-        Protocol_DataOut(5) = &H4E          'Category(6)=asking = 0x4E
+        Protocol_DataOut(5) = REGISTER_READ_N          'Category(6)=asking = 0x4E
         Protocol_DataOut(6) = Protocol_Byte_To_Read           'Data=ask n_read_byte
         Protocol_DataOut(7) = Calc_Chk_Out(7)       'Checksum(7)
 
@@ -509,12 +509,12 @@ Not_Founded_COM:
         Clear_Buffer_DataIn()   ' Clear RX_Buffer
         Clear_Buffer_DataOut()  ' Clear TX_Buffer
 
-        Protocol_DataOut(0) = &HA5                  'Header(1)
+        Protocol_DataOut(0) = HEADER_BYTE                  'Header(1)
         Protocol_DataOut(1) = Protocol_Byte_To_Write + 8           'NumByte(2)
-        Protocol_DataOut(2) = &H41                  'CommandCode(3)
+        Protocol_DataOut(2) = SET_ADDRESS_POINTER                  'CommandCode(3)
         Protocol_DataOut(3) = (Address And &HFF00) >> 8          'AddressH(4)
         Protocol_DataOut(4) = Address And &HFF           'AddressL(5)
-        Protocol_DataOut(5) = &H4D                  'Category(6)=write = 0x4D
+        Protocol_DataOut(5) = REGISTER_WRITE_N                  'Category(6)=write = 0x4D
         Protocol_DataOut(6) = Protocol_Byte_To_Write           'Data=write n_write_byte
 
         ' Payload is copied from MCP39F511_Array at the same offset as the device address, so
@@ -547,9 +547,9 @@ Not_Founded_COM:
         Clear_Buffer_DataIn()   ' Clear RX_Buffer
         Clear_Buffer_DataOut()  ' Clear TX_Buffer
 
-        Protocol_DataOut(0) = &HA5          'Header(1)
+        Protocol_DataOut(0) = HEADER_BYTE          'Header(1)
         Protocol_DataOut(1) = &H15           'NumByte(2)=21 dec
-        Protocol_DataOut(2) = &H50          'CommandCode(3)
+        Protocol_DataOut(2) = PAGE_WRITE_EEPROM          'CommandCode(3)
         Protocol_DataOut(3) = EepromPageNumber       'Data=page number
 
         ' Payload is always the 16 bytes at indices 0 to 15 of MCP39F511_EEPROM_Array, whatever
@@ -583,9 +583,9 @@ Not_Founded_COM:
         Clear_Buffer_DataIn()   ' Clear RX_Buffer
         Clear_Buffer_DataOut()  ' Clear TX_Buffer
 
-        Protocol_DataOut(0) = &HA5          'Header(1)
+        Protocol_DataOut(0) = HEADER_BYTE          'Header(1)
         Protocol_DataOut(1) = &H6           'NumByte(2)
-        Protocol_DataOut(2) = &H42          'CommandCode(3)
+        Protocol_DataOut(2) = PAGE_READ_EEPROM          'CommandCode(3)
         ' Only the high byte of Address is sent here; the low byte is not part of this frame.
         Protocol_DataOut(3) = (Address >> 8) And &HFF      'Data=Add_H_EEprom
         Protocol_DataOut(4) = EepromPageNumber       'Data=page number
