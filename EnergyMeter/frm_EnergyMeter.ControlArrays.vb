@@ -29,13 +29,13 @@ Partial Class frm_EnergyMeter
         ' There are twenty-five boxes. The Tst and La rows run Overcur, Overpow, Vsag, Vsur, while
         ' the Cl, Pin1 and Pin2 rows run Vsag, Vsur, Overcur, Overpow. The five Overtemp boxes sit
         ' last, at indexes 20 to 24.
-        Me.SystemEventRegCheckBox = New System.Windows.Forms.CheckBox() {chk_OvercurTst, chl_OverpowTst, chk_VsagTst, chk_VsurTst, chk_OvercurLa, chk_OverpowLa, chk_VsagLa, chk_VsurLa, chk_VsagCl, chk_VsurCl, chk_OvercurCl, chk_OverpowCl, chk_VsagPin1, chk_VsurPin1, chk_OvercurPin1, chk_OverpowPin1, chk_VsagPin2, chk_VsurPin2, chk_OvercurPin2, chk_OverpowPin2, chk_OvertempTst, chk_OvertempLa, chk_OvertempCl, chk_OvertempPin1, chk_OvertempPin2}
+        Me.SystemEventRegCheckBox = New System.Windows.Forms.CheckBox() {chk_OvercurTst, chk_OverpowTst, chk_VsagTst, chk_VsurTst, chk_OvercurLa, chk_OverpowLa, chk_VsagLa, chk_VsurLa, chk_VsagCl, chk_VsurCl, chk_OvercurCl, chk_OverpowCl, chk_VsagPin1, chk_VsurPin1, chk_OvercurPin1, chk_OverpowPin1, chk_VsagPin2, chk_VsurPin2, chk_OvercurPin2, chk_OverpowPin2, chk_OvertempTst, chk_OvertempLa, chk_OvertempCl, chk_OvertempPin1, chk_OvertempPin2}
         ' Index 0 is the first min/max slot and index 1 the second, matching MinMaxConfRegComboBox
         ' and MinMaxTypeConfRegLabel.
         Me.MinMaxConfRegCheckBox = New System.Windows.Forms.CheckBox() {chk_MinMax1, chk_MinMax2}
         ' Indexes 3 and 4 are the PGA boxes, which InitializeArrayOfObject sets to index 3 rather
         ' than 0.
-        Me.SystemConfRegComboBox = New System.Windows.Forms.ComboBox() {cmb_AdcShutdown, cmd_AdcReset, cmb_UartSpeed, cmb_PgaCh0, cmb_PgaCh1}
+        Me.SystemConfRegComboBox = New System.Windows.Forms.ComboBox() {cmb_AdcShutdown, cmb_AdcReset, cmb_UartSpeed, cmb_PgaCh0, cmb_PgaCh1}
         Me.MinMaxConfRegComboBox = New System.Windows.Forms.ComboBox() {cmb_MaxMin1SelectRegister, cmb_MaxMin2SelectRegister}
         Me.MinMaxTypeConfRegLabel = New System.Windows.Forms.Label() {lbl_MinMax1Type, lbl_MinMax2Type}
         ' This always returns True, since no step here reports failure.

@@ -230,7 +230,7 @@ Partial Public Class frm_EnergyMeter
     ''' Keeps TempEventConfigurationReister and row 35 in step with the event checkboxes. Only the
     ''' bit of the changed box is set or cleared.
     ''' </summary>
-    Private Sub chk_EventConfigurationReister(ByVal sender As Object, ByVal e As EventArgs) Handles chk_OvertempPin2.CheckedChanged, chk_OvertempPin1.CheckedChanged, chk_VsurPin2.CheckedChanged, chk_VsagPin2.CheckedChanged, chk_OverpowPin2.CheckedChanged, chk_OvercurPin2.CheckedChanged, chk_OvercurPin1.CheckedChanged, chk_OverpowPin1.CheckedChanged, chk_VsurPin1.CheckedChanged, chk_VsagPin1.CheckedChanged, chk_OvertempCl.CheckedChanged, chk_OverpowCl.CheckedChanged, chk_OvercurCl.CheckedChanged, chk_VsurCl.CheckedChanged, chk_VsagCl.CheckedChanged, chk_OvertempLa.CheckedChanged, chk_VsurLa.CheckedChanged, chk_VsagLa.CheckedChanged, chk_OverpowLa.CheckedChanged, chk_OvercurLa.CheckedChanged, chk_OvertempTst.CheckedChanged, chk_VsurTst.CheckedChanged, chk_VsagTst.CheckedChanged, chl_OverpowTst.CheckedChanged, chk_OvercurTst.CheckedChanged
+    Private Sub chk_EventConfigurationReister(ByVal sender As Object, ByVal e As EventArgs) Handles chk_OvertempPin2.CheckedChanged, chk_OvertempPin1.CheckedChanged, chk_VsurPin2.CheckedChanged, chk_VsagPin2.CheckedChanged, chk_OverpowPin2.CheckedChanged, chk_OvercurPin2.CheckedChanged, chk_OvercurPin1.CheckedChanged, chk_OverpowPin1.CheckedChanged, chk_VsurPin1.CheckedChanged, chk_VsagPin1.CheckedChanged, chk_OvertempCl.CheckedChanged, chk_OverpowCl.CheckedChanged, chk_OvercurCl.CheckedChanged, chk_VsurCl.CheckedChanged, chk_VsagCl.CheckedChanged, chk_OvertempLa.CheckedChanged, chk_VsurLa.CheckedChanged, chk_VsagLa.CheckedChanged, chk_OverpowLa.CheckedChanged, chk_OvercurLa.CheckedChanged, chk_OvertempTst.CheckedChanged, chk_VsurTst.CheckedChanged, chk_VsagTst.CheckedChanged, chk_OverpowTst.CheckedChanged, chk_OvercurTst.CheckedChanged
         Dim I As Integer
 
         If Abort_Event Then Exit Sub
@@ -310,7 +310,7 @@ Partial Public Class frm_EnergyMeter
     ''' bits 3-4, 5-6, 13-15, 24-26 and 27-29. Each field is cleared before the new value is ORed
     ''' in, so an old value leaves no bits behind.
     ''' </summary>
-    Private Sub cmb_SystemConfRegComboBox(ByVal sender As Object, ByVal e As EventArgs) Handles cmb_PgaCh1.SelectedIndexChanged, cmb_PgaCh0.SelectedIndexChanged, cmb_UartSpeed.SelectedIndexChanged, cmd_AdcReset.SelectedIndexChanged, cmb_AdcShutdown.SelectedIndexChanged
+    Private Sub cmb_SystemConfRegComboBox(ByVal sender As Object, ByVal e As EventArgs) Handles cmb_PgaCh1.SelectedIndexChanged, cmb_PgaCh0.SelectedIndexChanged, cmb_UartSpeed.SelectedIndexChanged, cmb_AdcReset.SelectedIndexChanged, cmb_AdcShutdown.SelectedIndexChanged
         Dim I As Integer
 
         If Abort_Event Then Exit Sub
@@ -318,7 +318,7 @@ Partial Public Class frm_EnergyMeter
         For I = 0 To UBound(SystemConfRegComboBox)
             If SystemConfRegComboBox(I).Name = DirectCast(sender, ComboBox).Name Then
                 ' Each case reads a fixed control, not the sender. SystemConfRegComboBox must
-                ' therefore list cmb_AdcShutdown, cmd_AdcReset, cmb_UartSpeed, cmb_PgaCh0 and
+                ' therefore list cmb_AdcShutdown, cmb_AdcReset, cmb_UartSpeed, cmb_PgaCh0 and
                 ' cmb_PgaCh1 in that order.
                 Select Case I
                     Case 0
@@ -329,7 +329,7 @@ Partial Public Class frm_EnergyMeter
                         TempSystemConfigurationRegister = TempSystemConfigurationRegister Or (CUInt(cmb_AdcShutdown.SelectedIndex) << 3)
                     Case 1
                         TempSystemConfigurationRegister = TempSystemConfigurationRegister And Not (3 << 5)
-                        TempSystemConfigurationRegister = TempSystemConfigurationRegister Or (CUInt(cmd_AdcReset.SelectedIndex) << 5)
+                        TempSystemConfigurationRegister = TempSystemConfigurationRegister Or (CUInt(cmb_AdcReset.SelectedIndex) << 5)
                     Case 2
                         TempSystemConfigurationRegister = TempSystemConfigurationRegister And Not (7 << 13)
                         TempSystemConfigurationRegister = TempSystemConfigurationRegister Or (CUInt(cmb_UartSpeed.SelectedIndex) << 13)

@@ -10,7 +10,7 @@ Partial Class frm_EnergyMeter
     Friend WithEvents Tab_SelectActionMCP39F511 As System.Windows.Forms.TabControl
     Friend WithEvents tab_Registers As System.Windows.Forms.TabPage
     Friend WithEvents grp_DesignConfigurationRegisters As System.Windows.Forms.GroupBox
-    Friend WithEvents lbl_EventConfigurationReister As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_EventConfigurationRegister As System.Windows.Forms.GroupBox
     Friend WithEvents chk_OvertempPin2 As System.Windows.Forms.CheckBox
     Friend WithEvents chk_OvertempPin1 As System.Windows.Forms.CheckBox
     Friend WithEvents chk_OvertempCl As System.Windows.Forms.CheckBox
@@ -34,7 +34,7 @@ Partial Class frm_EnergyMeter
     Friend WithEvents chk_OvercurLa As System.Windows.Forms.CheckBox
     Friend WithEvents chk_VsurTst As System.Windows.Forms.CheckBox
     Friend WithEvents chk_VsagTst As System.Windows.Forms.CheckBox
-    Friend WithEvents chl_OverpowTst As System.Windows.Forms.CheckBox
+    Friend WithEvents chk_OverpowTst As System.Windows.Forms.CheckBox
     Friend WithEvents chk_OvercurTst As System.Windows.Forms.CheckBox
     Friend WithEvents grp_RangeRegister As System.Windows.Forms.GroupBox
     Friend WithEvents lbl_VoltageRange As System.Windows.Forms.Label
@@ -61,7 +61,7 @@ Partial Class frm_EnergyMeter
     Friend WithEvents lbl_UartSpeed As System.Windows.Forms.Label
     Friend WithEvents cmb_UartSpeed As System.Windows.Forms.ComboBox
     Friend WithEvents lbl_AdcReset As System.Windows.Forms.Label
-    Friend WithEvents cmd_AdcReset As System.Windows.Forms.ComboBox
+    Friend WithEvents cmb_AdcReset As System.Windows.Forms.ComboBox
     Friend WithEvents lbl_AdcShutdown As System.Windows.Forms.Label
     Friend WithEvents cmb_AdcShutdown As System.Windows.Forms.ComboBox
     Friend WithEvents chk_ZcdInv As System.Windows.Forms.CheckBox

@@ -66,7 +66,7 @@ Partial Class frm_EnergyMeter
         Me.cmd_FactoryParameters = New System.Windows.Forms.Button()
         Me.grp_DesignConfigurationRegisters = New System.Windows.Forms.GroupBox()
         Me.chk_NoLoadThreshold = New System.Windows.Forms.CheckBox()
-        Me.lbl_EventConfigurationReister = New System.Windows.Forms.GroupBox()
+        Me.grp_EventConfigurationRegister = New System.Windows.Forms.GroupBox()
         Me.cmd_SetEventTheshold = New System.Windows.Forms.Button()
         Me.chk_OvertempPin2 = New System.Windows.Forms.CheckBox()
         Me.chk_OvertempPin1 = New System.Windows.Forms.CheckBox()
@@ -91,7 +91,7 @@ Partial Class frm_EnergyMeter
         Me.chk_OvercurLa = New System.Windows.Forms.CheckBox()
         Me.chk_VsurTst = New System.Windows.Forms.CheckBox()
         Me.chk_VsagTst = New System.Windows.Forms.CheckBox()
-        Me.chl_OverpowTst = New System.Windows.Forms.CheckBox()
+        Me.chk_OverpowTst = New System.Windows.Forms.CheckBox()
         Me.chk_OvercurTst = New System.Windows.Forms.CheckBox()
         Me.txt_NoLoadThreshold = New System.Windows.Forms.TextBox()
         Me.lbl_NoLoadThreshold = New System.Windows.Forms.Label()
@@ -119,7 +119,7 @@ Partial Class frm_EnergyMeter
         Me.lbl_UartSpeed = New System.Windows.Forms.Label()
         Me.cmb_UartSpeed = New System.Windows.Forms.ComboBox()
         Me.lbl_AdcReset = New System.Windows.Forms.Label()
-        Me.cmd_AdcReset = New System.Windows.Forms.ComboBox()
+        Me.cmb_AdcReset = New System.Windows.Forms.ComboBox()
         Me.lbl_AdcShutdown = New System.Windows.Forms.Label()
         Me.cmb_AdcShutdown = New System.Windows.Forms.ComboBox()
         Me.chk_ZcdInv = New System.Windows.Forms.CheckBox()
@@ -287,7 +287,7 @@ Partial Class frm_EnergyMeter
         Me.grp_RegistersTable.SuspendLayout()
         CType(Me.dgv_AllRegisters, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.grp_DesignConfigurationRegisters.SuspendLayout()
-        Me.lbl_EventConfigurationReister.SuspendLayout()
+        Me.grp_EventConfigurationRegister.SuspendLayout()
         Me.grp_RangeRegister.SuspendLayout()
         Me.grp_SystemConfigurationRegister.SuspendLayout()
         Me.GroupBox1.SuspendLayout()
@@ -696,7 +696,7 @@ Partial Class frm_EnergyMeter
         'grp_DesignConfigurationRegisters
         '
         Me.grp_DesignConfigurationRegisters.Controls.Add(Me.chk_NoLoadThreshold)
-        Me.grp_DesignConfigurationRegisters.Controls.Add(Me.lbl_EventConfigurationReister)
+        Me.grp_DesignConfigurationRegisters.Controls.Add(Me.grp_EventConfigurationRegister)
         Me.grp_DesignConfigurationRegisters.Controls.Add(Me.txt_NoLoadThreshold)
         Me.grp_DesignConfigurationRegisters.Controls.Add(Me.lbl_NoLoadThreshold)
         Me.grp_DesignConfigurationRegisters.Controls.Add(Me.grp_RangeRegister)
@@ -737,40 +737,40 @@ Partial Class frm_EnergyMeter
         Me.chk_NoLoadThreshold.TabIndex = 14
         Me.chk_NoLoadThreshold.UseVisualStyleBackColor = True
         '
-        'lbl_EventConfigurationReister
+        'grp_EventConfigurationRegister
         '
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.cmd_SetEventTheshold)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvertempPin2)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvertempPin1)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvertempCl)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvertempLa)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvertempTst)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OverpowPin2)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvercurPin2)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsurPin2)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsagPin2)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OverpowPin1)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvercurPin1)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsurPin1)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsagPin1)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OverpowCl)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvercurCl)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsurCl)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsagCl)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsurLa)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsagLa)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OverpowLa)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvercurLa)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsurTst)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_VsagTst)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chl_OverpowTst)
-        Me.lbl_EventConfigurationReister.Controls.Add(Me.chk_OvercurTst)
-        Me.lbl_EventConfigurationReister.Location = New System.Drawing.Point(891, 15)
-        Me.lbl_EventConfigurationReister.Name = "lbl_EventConfigurationReister"
-        Me.lbl_EventConfigurationReister.Size = New System.Drawing.Size(342, 250)
-        Me.lbl_EventConfigurationReister.TabIndex = 89
-        Me.lbl_EventConfigurationReister.TabStop = False
-        Me.lbl_EventConfigurationReister.Text = "Event onfiguration Registers"
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.cmd_SetEventTheshold)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvertempPin2)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvertempPin1)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvertempCl)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvertempLa)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvertempTst)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OverpowPin2)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvercurPin2)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsurPin2)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsagPin2)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OverpowPin1)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvercurPin1)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsurPin1)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsagPin1)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OverpowCl)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvercurCl)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsurCl)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsagCl)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsurLa)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsagLa)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OverpowLa)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvercurLa)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsurTst)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_VsagTst)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OverpowTst)
+        Me.grp_EventConfigurationRegister.Controls.Add(Me.chk_OvercurTst)
+        Me.grp_EventConfigurationRegister.Location = New System.Drawing.Point(891, 15)
+        Me.grp_EventConfigurationRegister.Name = "grp_EventConfigurationRegister"
+        Me.grp_EventConfigurationRegister.Size = New System.Drawing.Size(342, 250)
+        Me.grp_EventConfigurationRegister.TabIndex = 89
+        Me.grp_EventConfigurationRegister.TabStop = False
+        Me.grp_EventConfigurationRegister.Text = "Event onfiguration Registers"
         '
         'cmd_SetEventTheshold
         '
@@ -1011,15 +1011,15 @@ Partial Class frm_EnergyMeter
         Me.chk_VsagTst.Text = "VSAG TST"
         Me.chk_VsagTst.UseVisualStyleBackColor = True
         '
-        'chl_OverpowTst
+        'chk_OverpowTst
         '
-        Me.chl_OverpowTst.AutoSize = True
-        Me.chl_OverpowTst.Location = New System.Drawing.Point(10, 200)
-        Me.chl_OverpowTst.Name = "chl_OverpowTst"
-        Me.chl_OverpowTst.Size = New System.Drawing.Size(106, 17)
-        Me.chl_OverpowTst.TabIndex = 2
-        Me.chl_OverpowTst.Text = "OVERPOW TST"
-        Me.chl_OverpowTst.UseVisualStyleBackColor = True
+        Me.chk_OverpowTst.AutoSize = True
+        Me.chk_OverpowTst.Location = New System.Drawing.Point(10, 200)
+        Me.chk_OverpowTst.Name = "chk_OverpowTst"
+        Me.chk_OverpowTst.Size = New System.Drawing.Size(106, 17)
+        Me.chk_OverpowTst.TabIndex = 2
+        Me.chk_OverpowTst.Text = "OVERPOW TST"
+        Me.chk_OverpowTst.UseVisualStyleBackColor = True
         '
         'chk_OvercurTst
         '
@@ -1240,7 +1240,7 @@ Partial Class frm_EnergyMeter
         Me.GroupBox1.Controls.Add(Me.lbl_UartSpeed)
         Me.GroupBox1.Controls.Add(Me.cmb_UartSpeed)
         Me.GroupBox1.Controls.Add(Me.lbl_AdcReset)
-        Me.GroupBox1.Controls.Add(Me.cmd_AdcReset)
+        Me.GroupBox1.Controls.Add(Me.cmb_AdcReset)
         Me.GroupBox1.Controls.Add(Me.lbl_AdcShutdown)
         Me.GroupBox1.Controls.Add(Me.cmb_AdcShutdown)
         Me.GroupBox1.Location = New System.Drawing.Point(130, 15)
@@ -1327,19 +1327,19 @@ Partial Class frm_EnergyMeter
         Me.lbl_AdcReset.TabIndex = 92
         Me.lbl_AdcReset.Text = "ADC Reset"
         '
-        'cmd_AdcReset
+        'cmb_AdcReset
         '
-        Me.cmd_AdcReset.Cursor = System.Windows.Forms.Cursors.Default
-        Me.cmd_AdcReset.DropDownHeight = 100
-        Me.cmd_AdcReset.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cmd_AdcReset.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cmd_AdcReset.FormattingEnabled = True
-        Me.cmd_AdcReset.IntegralHeight = False
-        Me.cmd_AdcReset.Items.AddRange(New Object() {"00 No ADC Reset (Default)", "01 I1 ADC Reset", "10 V1 ADC Reset", "11 I1 and V1 Reset"})
-        Me.cmd_AdcReset.Location = New System.Drawing.Point(6, 50)
-        Me.cmd_AdcReset.Name = "cmd_AdcReset"
-        Me.cmd_AdcReset.Size = New System.Drawing.Size(200, 22)
-        Me.cmd_AdcReset.TabIndex = 2
+        Me.cmb_AdcReset.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmb_AdcReset.DropDownHeight = 100
+        Me.cmb_AdcReset.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmb_AdcReset.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmb_AdcReset.FormattingEnabled = True
+        Me.cmb_AdcReset.IntegralHeight = False
+        Me.cmb_AdcReset.Items.AddRange(New Object() {"00 No ADC Reset (Default)", "01 I1 ADC Reset", "10 V1 ADC Reset", "11 I1 and V1 Reset"})
+        Me.cmb_AdcReset.Location = New System.Drawing.Point(6, 50)
+        Me.cmb_AdcReset.Name = "cmb_AdcReset"
+        Me.cmb_AdcReset.Size = New System.Drawing.Size(200, 22)
+        Me.cmb_AdcReset.TabIndex = 2
         '
         'lbl_AdcShutdown
         '
@@ -3274,8 +3274,8 @@ Partial Class frm_EnergyMeter
         CType(Me.dgv_AllRegisters, System.ComponentModel.ISupportInitialize).EndInit()
         Me.grp_DesignConfigurationRegisters.ResumeLayout(False)
         Me.grp_DesignConfigurationRegisters.PerformLayout()
-        Me.lbl_EventConfigurationReister.ResumeLayout(False)
-        Me.lbl_EventConfigurationReister.PerformLayout()
+        Me.grp_EventConfigurationRegister.ResumeLayout(False)
+        Me.grp_EventConfigurationRegister.PerformLayout()
         Me.grp_RangeRegister.ResumeLayout(False)
         Me.grp_RangeRegister.PerformLayout()
         Me.grp_SystemConfigurationRegister.ResumeLayout(False)

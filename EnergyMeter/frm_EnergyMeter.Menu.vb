@@ -130,7 +130,7 @@ Partial Class frm_EnergyMeter
 
 #Region "Action Menu"
 
-    Private Sub cmd_Trash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pct_Trash.Click
+    Private Sub pct_Trash_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pct_Trash.Click
 
         ' Graph data can be reset only while reading is stopped.
         If ReadOutputRegistersInProgress = True Then
@@ -303,7 +303,7 @@ Partial Class frm_EnergyMeter
 
     End Sub
 
-    Private Sub pctStopReadData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pct_StopReadData.Click
+    Private Sub pct_StopReadData_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pct_StopReadData.Click
         If ReadOutputRegistersInProgress = True Then
             ' Only the reading flag and the save timer are turned off here; the graph timer's
             ' state is not changed.

@@ -26,7 +26,7 @@ Partial Class frm_COM
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm_COM))
         Me.SerialPort = New System.IO.Ports.SerialPort(Me.components)
         Me.fra_Find_Com = New System.Windows.Forms.GroupBox()
-        Me.lbl_CMD_Type = New System.Windows.Forms.GroupBox()
+        Me.fra_CMD_Type = New System.Windows.Forms.GroupBox()
         Me.txt_CMD_Type = New System.Windows.Forms.TextBox()
         Me.fra_Logger = New System.Windows.Forms.GroupBox()
         Me.rch_Logger = New System.Windows.Forms.RichTextBox()
@@ -57,7 +57,7 @@ Partial Class frm_COM
         Me.cmd_OpenCOM = New System.Windows.Forms.Button()
         Me.cmb_SelectCom = New System.Windows.Forms.ComboBox()
         Me.fra_Find_Com.SuspendLayout()
-        Me.lbl_CMD_Type.SuspendLayout()
+        Me.fra_CMD_Type.SuspendLayout()
         Me.fra_Logger.SuspendLayout()
         Me.fra_Device.SuspendLayout()
         Me.fra_SelectCom.SuspendLayout()
@@ -70,7 +70,7 @@ Partial Class frm_COM
         '
         'fra_Find_Com
         '
-        Me.fra_Find_Com.Controls.Add(Me.lbl_CMD_Type)
+        Me.fra_Find_Com.Controls.Add(Me.fra_CMD_Type)
         Me.fra_Find_Com.Controls.Add(Me.fra_Logger)
         Me.fra_Find_Com.Controls.Add(Me.fra_Device)
         Me.fra_Find_Com.Controls.Add(Me.fra_SelectCom)
@@ -80,15 +80,15 @@ Partial Class frm_COM
         Me.fra_Find_Com.TabIndex = 0
         Me.fra_Find_Com.TabStop = False
         '
-        'lbl_CMD_Type
+        'fra_CMD_Type
         '
-        Me.lbl_CMD_Type.Controls.Add(Me.txt_CMD_Type)
-        Me.lbl_CMD_Type.Location = New System.Drawing.Point(480, 10)
-        Me.lbl_CMD_Type.Name = "lbl_CMD_Type"
-        Me.lbl_CMD_Type.Size = New System.Drawing.Size(517, 124)
-        Me.lbl_CMD_Type.TabIndex = 4
-        Me.lbl_CMD_Type.TabStop = False
-        Me.lbl_CMD_Type.Text = "Cmd Type:"
+        Me.fra_CMD_Type.Controls.Add(Me.txt_CMD_Type)
+        Me.fra_CMD_Type.Location = New System.Drawing.Point(480, 10)
+        Me.fra_CMD_Type.Name = "fra_CMD_Type"
+        Me.fra_CMD_Type.Size = New System.Drawing.Size(517, 124)
+        Me.fra_CMD_Type.TabIndex = 4
+        Me.fra_CMD_Type.TabStop = False
+        Me.fra_CMD_Type.Text = "Cmd Type:"
         '
         'txt_CMD_Type
         '
@@ -414,8 +414,8 @@ Partial Class frm_COM
         Me.Name = "frm_COM"
         Me.Text = "MCP39Fxxx Driver"
         Me.fra_Find_Com.ResumeLayout(False)
-        Me.lbl_CMD_Type.ResumeLayout(False)
-        Me.lbl_CMD_Type.PerformLayout()
+        Me.fra_CMD_Type.ResumeLayout(False)
+        Me.fra_CMD_Type.PerformLayout()
         Me.fra_Logger.ResumeLayout(False)
         Me.fra_Device.ResumeLayout(False)
         Me.fra_Device.PerformLayout()
@@ -451,7 +451,7 @@ Partial Class frm_COM
     Friend WithEvents lbl_ID As System.Windows.Forms.Label
     Friend WithEvents txt_BitParity As System.Windows.Forms.TextBox
     Friend WithEvents lbl_BitParity As System.Windows.Forms.Label
-    Friend WithEvents lbl_CMD_Type As System.Windows.Forms.GroupBox
+    Friend WithEvents fra_CMD_Type As System.Windows.Forms.GroupBox
     Friend WithEvents txt_CMD_Type As System.Windows.Forms.TextBox
     Friend WithEvents rch_Logger As System.Windows.Forms.RichTextBox
     Friend WithEvents lbl_TimeOut As System.Windows.Forms.Label
