@@ -53,7 +53,7 @@ Partial Class frm_EnergyMeter
     Friend WithEvents chk_VrefCal As System.Windows.Forms.CheckBox
     Friend WithEvents txt_VrefCal As System.Windows.Forms.TextBox
     Friend WithEvents lbl_VrefCal As System.Windows.Forms.Label
-    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_SystemConfigurationComboBoxes As System.Windows.Forms.GroupBox
     Friend WithEvents lbl_PgaCh1 As System.Windows.Forms.Label
     Friend WithEvents cmb_PgaCh1 As System.Windows.Forms.ComboBox
     Friend WithEvents lbl_PgaCh0 As System.Windows.Forms.Label

@@ -111,7 +111,7 @@ Partial Class frm_EnergyMeter
         Me.chk_VrefCal = New System.Windows.Forms.CheckBox()
         Me.txt_VrefCal = New System.Windows.Forms.TextBox()
         Me.lbl_VrefCal = New System.Windows.Forms.Label()
-        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.grp_SystemConfigurationComboBoxes = New System.Windows.Forms.GroupBox()
         Me.lbl_PgaCh1 = New System.Windows.Forms.Label()
         Me.cmb_PgaCh1 = New System.Windows.Forms.ComboBox()
         Me.lbl_PgaCh0 = New System.Windows.Forms.Label()
@@ -290,7 +290,7 @@ Partial Class frm_EnergyMeter
         Me.grp_EventConfigurationRegister.SuspendLayout()
         Me.grp_RangeRegister.SuspendLayout()
         Me.grp_SystemConfigurationRegister.SuspendLayout()
-        Me.GroupBox1.SuspendLayout()
+        Me.grp_SystemConfigurationComboBoxes.SuspendLayout()
         Me.grp_CalibrationRegisters.SuspendLayout()
         Me.grp_OutputRegisters.SuspendLayout()
         Me.grp_SystemStatusRegister.SuspendLayout()
@@ -1187,7 +1187,7 @@ Partial Class frm_EnergyMeter
         Me.grp_SystemConfigurationRegister.Controls.Add(Me.chk_VrefCal)
         Me.grp_SystemConfigurationRegister.Controls.Add(Me.txt_VrefCal)
         Me.grp_SystemConfigurationRegister.Controls.Add(Me.lbl_VrefCal)
-        Me.grp_SystemConfigurationRegister.Controls.Add(Me.GroupBox1)
+        Me.grp_SystemConfigurationRegister.Controls.Add(Me.grp_SystemConfigurationComboBoxes)
         Me.grp_SystemConfigurationRegister.Controls.Add(Me.chk_ZcdInv)
         Me.grp_SystemConfigurationRegister.Controls.Add(Me.chk_ZcdPuls)
         Me.grp_SystemConfigurationRegister.Controls.Add(Me.chk_ZcdDisable)
@@ -1231,23 +1231,23 @@ Partial Class frm_EnergyMeter
         Me.lbl_VrefCal.TabIndex = 86
         Me.lbl_VrefCal.Text = "VREFCALL:"
         '
-        'GroupBox1
+        'grp_SystemConfigurationComboBoxes
         '
-        Me.GroupBox1.Controls.Add(Me.lbl_PgaCh1)
-        Me.GroupBox1.Controls.Add(Me.cmb_PgaCh1)
-        Me.GroupBox1.Controls.Add(Me.lbl_PgaCh0)
-        Me.GroupBox1.Controls.Add(Me.cmb_PgaCh0)
-        Me.GroupBox1.Controls.Add(Me.lbl_UartSpeed)
-        Me.GroupBox1.Controls.Add(Me.cmb_UartSpeed)
-        Me.GroupBox1.Controls.Add(Me.lbl_AdcReset)
-        Me.GroupBox1.Controls.Add(Me.cmb_AdcReset)
-        Me.GroupBox1.Controls.Add(Me.lbl_AdcShutdown)
-        Me.GroupBox1.Controls.Add(Me.cmb_AdcShutdown)
-        Me.GroupBox1.Location = New System.Drawing.Point(130, 15)
-        Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(297, 172)
-        Me.GroupBox1.TabIndex = 85
-        Me.GroupBox1.TabStop = False
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.lbl_PgaCh1)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.cmb_PgaCh1)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.lbl_PgaCh0)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.cmb_PgaCh0)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.lbl_UartSpeed)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.cmb_UartSpeed)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.lbl_AdcReset)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.cmb_AdcReset)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.lbl_AdcShutdown)
+        Me.grp_SystemConfigurationComboBoxes.Controls.Add(Me.cmb_AdcShutdown)
+        Me.grp_SystemConfigurationComboBoxes.Location = New System.Drawing.Point(130, 15)
+        Me.grp_SystemConfigurationComboBoxes.Name = "grp_SystemConfigurationComboBoxes"
+        Me.grp_SystemConfigurationComboBoxes.Size = New System.Drawing.Size(297, 172)
+        Me.grp_SystemConfigurationComboBoxes.TabIndex = 85
+        Me.grp_SystemConfigurationComboBoxes.TabStop = False
         '
         'lbl_PgaCh1
         '
@@ -3280,8 +3280,8 @@ Partial Class frm_EnergyMeter
         Me.grp_RangeRegister.PerformLayout()
         Me.grp_SystemConfigurationRegister.ResumeLayout(False)
         Me.grp_SystemConfigurationRegister.PerformLayout()
-        Me.GroupBox1.ResumeLayout(False)
-        Me.GroupBox1.PerformLayout()
+        Me.grp_SystemConfigurationComboBoxes.ResumeLayout(False)
+        Me.grp_SystemConfigurationComboBoxes.PerformLayout()
         Me.grp_CalibrationRegisters.ResumeLayout(False)
         Me.grp_CalibrationRegisters.PerformLayout()
         Me.grp_OutputRegisters.ResumeLayout(False)
