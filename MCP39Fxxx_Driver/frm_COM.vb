@@ -65,7 +65,7 @@ Public Class frm_COM
             Disable_Select_COM()
 
             '/*********** Send Cmd Fw Revision */
-            If Send_Cmd_FwRev_Request() = CBool(False) Then
+            If Send_Cmd_FwRev_Request() = False Then
                 ' Leaving DeviceFounded False here lets the auto search go on to the next port.
                 DeviceFounded = False
                 Exit Sub
@@ -165,7 +165,7 @@ Public Class frm_COM
 
     Private Sub txt_TimeOut_KeyDown(sender As Object, e As KeyEventArgs) Handles txt_TimeOut.KeyDown
         ' Pasted text skips KeyDown and is caught by TextChanged.
-        If RS232_Process_Number_Only(e) = CBool(False) Then
+        If RS232_Process_Number_Only(e) = False Then
             e.SuppressKeyPress = True
         End If
     End Sub
